@@ -1,0 +1,20 @@
+Public NotInheritable Class SysConst
+    Public Const SPLIT_CHAR As Char = ChrW(&H2593)
+    Public Const SPLIT_CHAR_SHORT_LINE As String = "-"
+    Public Const TIME_FORMAT As String = "HH:mm:ss"
+    Public Const ROOT_USER_ID As String = "ADMIN"
+    Public Const Approve As String = "APP"
+    Public Const Sign As String = "SIGN"
+    Public Const [New] As String = "NEW"
+    Public Const Audit As String = "ADT"
+    Public Const [Return] As String = "RETURN"
+    Public Const Cancel As String = "CANCEL"
+    Public Const Draft As String = "DFT"
+    Public Const No As String = "NO"
+    Public Const Close As String = "CLOSE"
+    Public Const Acc As String = "ACC"
+    Public Const AccEnd As String = "ACC_END"
+    Public Const Jz As String = "JZ"
+    Public Const Cash As String = "CASH"
+    Public Const Pay As String = "PAY"
+End Class
