@@ -26,7 +26,7 @@ Public NotInheritable Class ApplicationLog
 
 #Region "公共静态方法和函数"
 
-    Public Shared Sub WriteToFile(ByVal sysParams As String(), ByVal ex As Exception, ByVal methodDesc As String, ByVal additionalInformation As NameValueCollection)
+    Public Shared Sub WriteToFile(ByVal sysParams As String(), ByVal ex As Exception, ByVal methodDesc As String, Optional ByVal additionalInformation As NameValueCollection = Nothing)
         Try
 
             '如果目录门不存在，新建一个

@@ -107,13 +107,13 @@ Public Class BuildSql
         Select Case compareOpValue
             Case CompareOp.Equal
                 compareString = " = "
-            Case CompareOp.GreatThan
+            Case CompareOp.GreaterThan
                 compareString = " > "
-            Case CompareOp.GreatEqual
+            Case CompareOp.GreaterThanEqual
                 compareString = " >= "
             Case CompareOp.LessThan
                 compareString = " < "
-            Case CompareOp.LessEqual
+            Case CompareOp.LessThanEqual
                 compareString = " <= "
             Case CompareOp.Like
                 compareString = " LIKE "
@@ -132,9 +132,9 @@ Public Class BuildSql
     Private Shared Function GetFieldValue(ByVal dataType As FieldDataType, ByVal fldValue As String, ByVal sFormat As String) As String
         Dim rtnstr As String = ""
         Select Case dataType
-            Case FieldDataType.DateTimeType
+            Case FieldDataType.FldDateTime
                 rtnstr = SqlStr(fldValue)
-            Case FieldDataType.NumType
+            Case FieldDataType.FldNumber
                 If sFormat = "Like" Then
                     rtnstr = SqlLike(fldValue)
                 ElseIf sFormat = "NotLike" Then
@@ -146,9 +146,9 @@ Public Class BuildSql
                 Else
                     rtnstr = SqlStr(fldValue)
                 End If
-            Case FieldDataType.StringType
+            Case FieldDataType.FldString
                 rtnstr = SqlStr(fldValue)
-            Case FieldDataType.OtherType
+            Case FieldDataType.FldColumns
                 rtnstr = fldValue
         End Select
         Return rtnstr

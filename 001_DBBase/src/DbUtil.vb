@@ -493,7 +493,7 @@ Public Class DbUtil
                 Else
                     strVal = SqlStr(fldValue)
                 End If
-            Case FieldDataType.FldInt
+            Case FieldDataType.FldNumber
                 If sFormat = "in" Then
                     strVal = SqlIn(fldValue, dataType)
                 ElseIf sFormat = "notin" Then
@@ -501,7 +501,7 @@ Public Class DbUtil
                 Else
                     strVal = SqlStr(fldValue)
                 End If
-            Case FieldDataType.FldBoolean
+            Case FieldDataType.FldColumns
                 If sFormat = "in" Then
                     strVal = SqlIn(fldValue, dataType)
                 ElseIf sFormat = "notin" Then

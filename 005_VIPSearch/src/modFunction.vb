@@ -1,7 +1,7 @@
 Imports Microsoft.VisualBasic
 Imports System.Text.RegularExpressions
 
-Module modFunction
+Public Module modFunction
     Public Function getNoHtmlText(ByVal strContent As String) As String
         Dim retString As String = ""
         Dim mtchs As MatchCollection
