@@ -563,6 +563,7 @@ Public Class AppDB
                 Dim objWeb As New localhost.WebService()
                 ds = objWeb.GetDataSetSql(sysParams, sql)
         End Select
+        ds.Tables(0).TableName = tTable
         Return ds
     End Function
 

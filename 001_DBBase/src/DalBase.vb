@@ -182,7 +182,7 @@ Public Class DalBase
         'Check the business primary key exists.
         Dim rowBusiness As DataRow
         For Each rowBusiness In ds.Tables(0).Rows
-            If m_pkBusinessFileds IsNot Nothing Then
+            If m_pkBusinessFileds IsNot Nothing AndAlso m_pkBusinessFileds.Count > 0 Then
                 For Each field In m_pkBusinessFileds
                     field.FldValue = rowBusiness(field.FldName).ToString
                 Next
@@ -339,7 +339,7 @@ Public Class DalBase
                 Next
             End If
             'Check the business primary key exists.
-            If m_pkBusinessFileds IsNot Nothing And m_pkFileds IsNot Nothing Then
+            If m_pkBusinessFileds IsNot Nothing AndAlso m_pkBusinessFileds.Count > 0 And m_pkFileds IsNot Nothing Then
                 If IsPkBusinessExistUpdate(sysParams, m_pkBusinessFileds, m_pkFileds) Then
                     Throw New ACException(sysParams, "01.001.00006")
                 End If
@@ -626,7 +626,7 @@ Public Class DalBase
 
 
     Public Overridable Function Search(ByVal sysParams() As String, ByVal conCol As ConditionCollection) As DataSet
-        Dim strSqlWhere As String = ""
+        Dim strSqlWhere As String = BuildSql.BuildSqlByConditionCollection(sysParams, conCol)
         Dim ds As DataSet = Query(sysParams, strSqlWhere)
 
         Return ds
@@ -641,7 +641,7 @@ Public Class DalBase
     End Function
     Public Overridable Function Search(ByVal sysParams() As String, ByVal colNames As String, _
            ByVal conCol As ConditionCollection) As DataSet
-        Dim strSqlWhere As String = ""
+        Dim strSqlWhere As String = BuildSql.BuildSqlByConditionCollection(sysParams, conCol)
         Dim strSql As String
         strSql = m_sqlSelect.Trim.Replace("*", " " & colNames & " ") & " WHERE " & strSqlWhere
 
@@ -653,7 +653,7 @@ Public Class DalBase
 
     Public Overridable Function Search(ByVal sysParams() As String, ByVal colNames As String, _
             ByVal ordercolNames As String, ByVal conCol As ConditionCollection) As DataSet
-        Dim strSqlWhere As String = ""
+        Dim strSqlWhere As String = BuildSql.BuildSqlByConditionCollection(sysParams, conCol)
         Dim strSql As String
         strSql = m_sqlSelect.Trim.Replace("*", " " & colNames & " ") & " WHERE " & strSqlWhere & " ORDER BY " & ordercolNames
 
@@ -714,7 +714,7 @@ Public Class DalBase
 
         SqlBuffer = "SELECT COUNT(*) FROM " & m_tableName
 
-        Dim strSqlWhere As String = ""
+        Dim strSqlWhere As String = BuildSql.BuildSqlByConditionCollection(sysParams, conCol)
 
         If strSqlWhere.Trim <> "" Then
             SqlBuffer = SqlBuffer & " WHERE " & strSqlWhere

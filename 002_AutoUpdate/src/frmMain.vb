@@ -224,7 +224,7 @@ Public Class frmMain
             Thread.Sleep(200)
 
             My.Computer.FileSystem.WriteAllText(G_STARTPATH & "updatelog.txt", "2|", False, System.Text.Encoding.Default)
-            Shell(G_STARTPATH & fileContents.Split("|")(3))
+            Shell((G_STARTPATH & fileContents.Split("|")(3)).Replace("\", IO.Path.DirectorySeparatorChar))
         End If
 
 

@@ -901,11 +901,13 @@ Public Class BookGet
                             ' "图：" and a line break, placed ahead of the text.
                             If StringFromMatch.IndexOf("src=""") > -1 Then
                                 Result = getMidString(StringFromMatch, "src=""", ".jpg""") & ".jpg"
-                                If Result = "" Then
-                                    Result = getMidString(StringFromMatch, "src=""", ".gif""") & ".gif"""
+                                If Result = ".jpg" Then
+                                    Result = getMidString(StringFromMatch, "src=""", ".gif""") & ".gif"
                                 End If
-                                If Not Result = "" Then
+                                If Not Result = ".gif" Then
                                     Result = "图：" & Result & vbCrLf
+                                Else
+                                    Result = ""
                                 End If
                             End If
                             ' Each paragraph gets seven non-breaking spaces as a leading indent,

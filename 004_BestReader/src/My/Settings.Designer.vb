@@ -400,6 +400,210 @@ Namespace My
                 Me("TextBack") = value
             End Set
         End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
+        Public Property ADClick() As String
+            Get
+                Return CType(Me("ADClick"),String)
+            End Get
+            Set
+                Me("ADClick") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
+        Public Property SearchHistory() As String
+            Get
+                Return CType(Me("SearchHistory"),String)
+            End Get
+            Set
+                Me("SearchHistory") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
+        Public Property MyDesk() As String
+            Get
+                Return CType(Me("MyDesk"),String)
+            End Get
+            Set
+                Me("MyDesk") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("12")>  _
+        Public Property HRRow() As Integer
+            Get
+                Return CType(Me("HRRow"),Integer)
+            End Get
+            Set
+                Me("HRRow") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("30")>  _
+        Public Property HRTextCount() As Integer
+            Get
+                Return CType(Me("HRTextCount"),Integer)
+            End Get
+            Set
+                Me("HRTextCount") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("False")>  _
+        Public Property HRAllScream() As Boolean
+            Get
+                Return CType(Me("HRAllScream"),Boolean)
+            End Get
+            Set
+                Me("HRAllScream") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("False")>  _
+        Public Property HRAuto() As Boolean
+            Get
+                Return CType(Me("HRAuto"),Boolean)
+            End Get
+            Set
+                Me("HRAuto") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("30")>  _
+        Public Property HRAutoTime() As Integer
+            Get
+                Return CType(Me("HRAutoTime"),Integer)
+            End Get
+            Set
+                Me("HRAutoTime") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("宋体")>  _
+        Public Property HRFont() As String
+            Get
+                Return CType(Me("HRFont"),String)
+            End Get
+            Set
+                Me("HRFont") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("16")>  _
+        Public Property HRSize() As String
+            Get
+                Return CType(Me("HRSize"),String)
+            End Get
+            Set
+                Me("HRSize") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("Black")>  _
+        Public Property HRFontColor() As String
+            Get
+                Return CType(Me("HRFontColor"),String)
+            End Get
+            Set
+                Me("HRFontColor") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("False")>  _
+        Public Property HRShuiJi() As Boolean
+            Get
+                Return CType(Me("HRShuiJi"),Boolean)
+            End Get
+            Set
+                Me("HRShuiJi") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
+        Public Property HRBGImage() As String
+            Get
+                Return CType(Me("HRBGImage"),String)
+            End Get
+            Set
+                Me("HRBGImage") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
+        Public Property HRSwf() As String
+            Get
+                Return CType(Me("HRSwf"),String)
+            End Get
+            Set
+                Me("HRSwf") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("False")>  _
+        Public Property HRShuiJiSwf() As Boolean
+            Get
+                Return CType(Me("HRShuiJiSwf"),Boolean)
+            End Get
+            Set
+                Me("HRShuiJiSwf") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("200")>  _
+        Public Property HRFlashWidth() As Integer
+            Get
+                Return CType(Me("HRFlashWidth"),Integer)
+            End Get
+            Set
+                Me("HRFlashWidth") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("200")>  _
+        Public Property HRFlashHeight() As Integer
+            Get
+                Return CType(Me("HRFlashHeight"),Integer)
+            End Get
+            Set
+                Me("HRFlashHeight") = value
+            End Set
+        End Property
     End Class
 End Namespace
 

@@ -1,0 +1,2 @@
+Public Class frmDownload
+End Class

@@ -1,0 +1,2 @@
+Public Class frmMusic
+End Class
