@@ -22,6 +22,7 @@ Public NotInheritable Class WebSites
     Private ReadOnly mProcess As Process
     Private ReadOnly mOldProxy As IWebProxy = WebRequest.DefaultWebProxy
     Private ReadOnly mLog As New StringBuilder()
+    Private ReadOnly mStarted As New Threading.ManualResetEvent(False)
 
     Public Sub New()
         Directory.CreateDirectory(Folder)
@@ -31,16 +32,18 @@ Public NotInheritable Class WebSites
         info.UseShellExecute = False
         info.RedirectStandardOutput = True
         mProcess = Process.Start(info)
-        mProcess.StandardOutput.ReadLine() ' "WebStandIn on ...": it is listening
         AddHandler mProcess.OutputDataReceived, AddressOf Logged
         mProcess.BeginOutputReadLine()
+        mStarted.WaitOne(30000) ' its first line ("WebStandIn on ...") says it is listening
         WebRequest.DefaultWebProxy = New WebProxy(ProxyUrl)
     End Sub
 
     Private Sub Logged(ByVal sender As Object, ByVal e As DataReceivedEventArgs)
+        If e.Data Is Nothing Then Return
         SyncLock mLog
             mLog.AppendLine(e.Data)
         End SyncLock
+        mStarted.Set()
     End Sub
 
     ''' <summary>"http://127.0.0.1:PORT", the value for http_proxy.</summary>
@@ -63,7 +66,7 @@ Public NotInheritable Class WebSites
         If contentType IsNot Nothing Then IO.File.WriteAllText(file & ".type", contentType)
     End Sub
 
-    ''' <summary>One line per request served so far: "200 GET http://..." or "404 ...".</summary>
+    ''' <summary>The stand-in's output: one line per request, "200 GET http://..." or "404 ...".</summary>
     Public ReadOnly Property Log As String
         Get
             SyncLock mLog

@@ -3,6 +3,7 @@ Imports System.ComponentModel
 Imports VIPSearch
 
 Public Class BookGetDown
+    Public mfrmTxtSearch As frmTxtSearch
     ''' <summary>
     ''' One worker serves both phases, the search page fetch and each per-row link fetch, so the two
     ''' never run at the same time.
@@ -150,7 +151,7 @@ Public Class BookGetDown
                         Case ""
                             ''获取搜索地址
                             DVList.Rows.Clear()
-                            Dim getBook As New BookGet
+                            Dim getBook As New VIPSearch.BookGet
                             strBookSouGou = getBook.getSouGouList(e.Result.ToString)
                             If strBookSouGou <> "" Then
                                 Try
@@ -187,7 +188,7 @@ Public Class BookGetDown
                                 '搜狗没有搜索到 
                             End If
                         Case Else
-                            Dim getBook As New BookGet
+                            Dim getBook As New VIPSearch.BookGet
                             strBookSouGou = getBook.getSouGouLink(e.Result.ToString)
                             If strBookSouGou <> "" Then
                                 ' The resolved link goes in Tag, not Value. The double-click

@@ -72,7 +72,7 @@ Public Class TianYaContent
                 Dim html As String = ""
                 If Not e.Result.ToString = "" Then
                     Dim result As String = ""
-                    Dim m_BookGet As New BookGet
+                    Dim m_BookGet As New VIPSearch.BookGet
                     html = m_BookGet.TianYaContent(mSearchUrl, e.Result.ToString, result)
                     If html <> "" Then
                         Dim torrentlist() As String

@@ -191,7 +191,6 @@ Partial Class frmMain
         'ToolStripStatusLabel3
         '
         Me.ToolStripStatusLabel3.Name = "ToolStripStatusLabel3"
-        Me.ToolStripStatusLabel3.Text = "1.0.0"
         '
         'DockPanel
         '

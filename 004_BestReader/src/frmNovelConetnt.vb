@@ -4,125 +4,24 @@ Public Class frmNovelConetnt
     Private mShowType As String = ""
 
     Private _BOOK_ID As String = ""
-    Public Property BOOKID() As String
-        Get
-            Return _BOOK_ID
-        End Get
-        Set(ByVal value As String)
-            _BOOK_ID = value
-        End Set
-    End Property
 
     Private _Title As String = ""
-    Public Property Title() As String
-        Get
-            Return _Title
-        End Get
-        Set(ByVal value As String)
-            _Title = value
-        End Set
-    End Property
 
     Private _Author As String = ""
-    Public Property Author() As String
-        Get
-            Return _Author
-        End Get
-        Set(ByVal value As String)
-            _Author = value
-        End Set
-    End Property
 
     Private _NewChap As String = ""
-    Public Property NewChap() As String
-        Get
-            Return _NewChap
-        End Get
-        Set(ByVal value As String)
-            _NewChap = value
-        End Set
-    End Property
 
     Private _NewTime As String = ""
-    Public Property NewTime() As String
-        Get
-            Return _NewTime
-        End Get
-        Set(ByVal value As String)
-            _NewTime = value
-        End Set
-    End Property
 
     Private _BigType As String = ""
-    Public Property BigType() As String
-        Get
-            Return _BigType
-        End Get
-        Set(ByVal value As String)
-            _BigType = value
-        End Set
-    End Property
 
     Private _Type As String = ""
-    Public Property Type() As String
-        Get
-            Return _Type
-        End Get
-        Set(ByVal value As String)
-            _Type = value
-        End Set
-    End Property
 
     Private _URL As String = ""
-    Public Property URL() As String
-        Get
-            Return _URL
-        End Get
-        Set(ByVal value As String)
-            _URL = value
-        End Set
-    End Property
 
     Private _DoWith As String = ""
-    Public Property DoWith() As String
-        Get
-            Return _DoWith
-        End Get
-        Set(ByVal value As String)
-            _DoWith = value
-        End Set
-    End Property
 
-    Private Sub frmNovelConetnt_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' The timers are stopped first so a tick cannot change the chapter or caret while the
-        ' position is saved.
-        Timer2.Enabled = False
-        Timer1.Enabled = False
-        saveRead()
 
-    End Sub
-
-    ''' <summary>
-    ''' Stores the reading position in TBOOK.B_DOWITH through a background job.
-    ''' </summary>
-    Private Sub saveRead()
-        Try
-            Dim db As New DatabaseBackDo
-            db.mType = "ChapDownload_update"
-            db.mTable = "TBOOK"
-            db.mKey = "B_ID"
-            db.mKeyValue = _BOOK_ID
-            db.mUpdatefield = "B_DOWITH"
-            ' Stored as "row|caret", e.g. row 12 with caret at 3400 gives "12|3400". getDVlistData
-            ' splits _DoWith on "|" in that order, so both sides must change together.
-            db.mUpdateValue = DVList.CurrentCell.RowIndex.ToString & "|" & texteditorDetail.SelectionStart.ToString
-            db.startRunBGSearch()
-            ' Passes the same "row|caret" string to G_Main.
-            G_Main.updateDowith(_BOOK_ID, db.mUpdateValue)
-        Catch ex As Exception
-            ShowStandardError(ex, "saveRead 99212")
-        End Try
-    End Sub
 
 
     ''' <summary>
@@ -133,53 +32,7 @@ Public Class frmNovelConetnt
     Dim mIC As Integer = 0
     Dim mSContent() As String
 
-    Private Sub frmNovelConetnt_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        ' AD is the auto-page delay in seconds. 0 is treated as unset and becomes 60, which gives
-        ' a 60000 ms Timer2 interval.
-        If My.Settings.AD = 0 Then My.Settings.AD = 60
-        ToolStripTextBox1.Text = My.Settings.AD
-        Timer2.Interval = My.Settings.AD * 1000
 
-        texteditorDetail.ZoomFactor = My.Settings.TextSize
-        texteditorDetail.Font = My.Settings.DefaultFont
-        texteditorDetail.BackColor = My.Settings.TextBack
-        texteditorDetail.ForeColor = My.Settings.TextColor
-
-        DVList.Columns.Item(1).HeaderText = Me.TabText & " - 章节列表"
-        setDVWidth()
-        ' "opentxt" loads no chapter list. Any other id loads the stored chapters. An empty id
-        ' with a URL fetches the chapter list in the background.
-        If _BOOK_ID <> "" Then
-            If _BOOK_ID = "opentxt" Then
-                PictureBox2.Visible = False
-            Else
-                getListDo()
-                PictureBox2.Visible = False
-            End If
-        Else
-            If _URL <> "" Then
-                Dim db As New DatabaseBackDo
-                db.mUrl = _URL
-                db.mForm = Me
-                db.mType = "frmNovelConetnt_getChap"
-                db.startRunBGSearch()
-            Else
-
-            End If
-        End If
-    End Sub
-
-    ''' <summary>
-    ''' Parses the fetched page into a chapter list with BookGet in "list" mode, then builds the
-    ''' chooser.
-    ''' </summary>
-    Public Sub getNewChap(ByVal Result As String)
-        Dim strBack As String = ""
-        Dim bookGet As New VIPSearch.BookGet
-        strBack = bookGet.getBookChap(_URL, Result, "list")
-        getList(strBack)
-        PictureBox2.Visible = False
-    End Sub
 
 
     Private Sub getList(ByVal Result As String)
@@ -368,7 +221,7 @@ Public Class frmNovelConetnt
         End With
     End Sub
 
-    Private Sub DVList_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DVList.CellClick
+    Public Sub DVList_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DVList.CellClick
         Try
             Try
                 ' A header click (row -1) only re-sorts by the hidden sort column 6. The sort is

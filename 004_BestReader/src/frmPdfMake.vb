@@ -135,7 +135,7 @@ Public Class frmPdfMake
                 If _frmNC.DVList.Rows(i).Cells("content").Value.ToString.IndexOf("images:▓") > -1 Then
                     Dim subPara1 As New Paragraph(vbCrLf & "该章节为图片，请点击下面的链接阅读（阅读时不用担心不小心点到广告，在线阅读），如果你不喜欢看图片请重新搜索小说下载别的文字版本：" & vbCrLf, font)
                     ch.Add(subPara1)
-                    Dim link1 As New Anchor("website", FontFactory.GetFont("Helvetica", 12, 4, New iTextSharp.text.Color(0, 0, 255)))
+                    Dim link1 As New Anchor("website", FontFactory.GetFont("Helvetica", 12, 4, New iTextSharp.text.BaseColor(0, 0, 255)))
                     ' The link target is read from column index 7, not by column name.
                     link1.Reference = _frmNC.DVList.Rows(i).Cells(7).Value.ToString
                     link1.Name = "点击浏览 " & _frmNC.DVList.Rows(i).Cells("标题").Value.ToString

@@ -36,6 +36,7 @@ Partial Class frmStartNew
         Me.XPanderPanel5 = New BSE.Windows.Forms.XPanderPanel()
         Me.BaiduBook1 = New BestReader.BaiduBook()
         Me.XPanderPanel3 = New BSE.Windows.Forms.XPanderPanel()
+        Me.MyDesk1 = New BestReader.MyDesk()
         Me.XPanderPanel6 = New BSE.Windows.Forms.XPanderPanel()
         Me.DaQiImage1 = New BestReader.DaQiImage()
         Me.XPanderPanel7 = New BSE.Windows.Forms.XPanderPanel()
@@ -98,8 +99,9 @@ Partial Class frmStartNew
         Me.TableLayoutPanel1.Controls.Add(Me.XPanderPanel4, 2, 0)
         Me.TableLayoutPanel1.Controls.Add(Me.XPanderPanel5, 3, 0)
         Me.TableLayoutPanel1.Controls.Add(Me.XPanderPanel3, 0, 1)
-        Me.TableLayoutPanel1.Controls.Add(Me.XPanderPanel6, 1, 1)
-        Me.TableLayoutPanel1.Controls.Add(Me.XPanderPanel7, 2, 1)
+        Me.TableLayoutPanel1.Controls.Add(Me.XPanderPanel6, 2, 1)
+        Me.TableLayoutPanel1.Controls.Add(Me.XPanderPanel7, 3, 1)
+        Me.TableLayoutPanel1.SetColumnSpan(Me.XPanderPanel3, 2)
         Me.TableLayoutPanel1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.TableLayoutPanel1.Name = "TableLayoutPanel1"
         Me.TableLayoutPanel1.RowCount = 2
@@ -165,10 +167,17 @@ Partial Class frmStartNew
         '
         'XPanderPanel3
         '
+        Me.XPanderPanel3.Controls.Add(Me.MyDesk1)
         Me.XPanderPanel3.Dock = System.Windows.Forms.DockStyle.Fill
         Me.XPanderPanel3.Name = "XPanderPanel3"
         Me.XPanderPanel3.TabIndex = 4
-        Me.XPanderPanel3.Text = "在线书桌"
+        Me.XPanderPanel3.Text = "我的书桌"
+        '
+        'MyDesk1
+        '
+        Me.MyDesk1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.MyDesk1.Name = "MyDesk1"
+        Me.MyDesk1.TabIndex = 0
         '
         'XPanderPanel6
         '
@@ -235,6 +244,7 @@ Partial Class frmStartNew
     Friend WithEvents XPanderPanel5 As BSE.Windows.Forms.XPanderPanel
     Friend WithEvents BaiduBook1 As BestReader.BaiduBook
     Friend WithEvents XPanderPanel3 As BSE.Windows.Forms.XPanderPanel
+    Friend WithEvents MyDesk1 As BestReader.MyDesk
     Friend WithEvents XPanderPanel6 As BSE.Windows.Forms.XPanderPanel
     Friend WithEvents DaQiImage1 As BestReader.DaQiImage
     Friend WithEvents XPanderPanel7 As BSE.Windows.Forms.XPanderPanel

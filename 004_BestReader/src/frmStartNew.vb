@@ -9,6 +9,7 @@ Public Class frmStartNew
         Sohu1.mFrmStart = Me
         BaiduBook1.mFrmStart = Me
         DaQiImage1.mFrmStart = Me
+        MyDesk1.mfrmStartNew = Me
         QiDianNew1.startRunBGSearch()
         Sina1.startRunBGSearch()
         Sohu1.startRunBGSearch()

@@ -24,7 +24,7 @@ Public Class frmWLContent
         End Try
 
         If mWLContent <> "" Then
-            mID = Mid(mWLContent, mWLContent.IndexOf("▓") + 1, mWLContent.LastIndexOf("▓"))
+            mID = Strings.Mid(mWLContent, mWLContent.IndexOf("▓") + 1, mWLContent.LastIndexOf("▓"))
             Me.AlphaBlendTextBox1.Text = mWLContent.Replace(mID, "")
 
             Dim mSpace As String = ""

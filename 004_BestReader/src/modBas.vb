@@ -5,7 +5,7 @@ Module modBas
     ''' </summary>
     Public sysParams() As String = {"S0001", My.Settings.Bak2, "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & IO.Path.DirectorySeparatorChar & "BestReader.db", Application.StartupPath, "GB", "HS0002", "0", "http://localhost:65360/WebServices/WebService.asmx"}
     Public G_Main As frmMain
-    Public G_Music As WeifenLuo.WinFormsUI.DockContent
+    Public G_Music As frmMusic
     Public G_SORT_COUNT As Integer = 0
     Public G_VIP As Boolean = False
     Public G_Version As String = ""

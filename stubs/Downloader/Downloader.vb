@@ -73,8 +73,9 @@ Namespace Global.Downloader.Core
             Catch ex As Exception
                 Raise(Sub() RaiseEvent DownloadError(Me, New DownloadErrorEventArgs(ex.Message, ex)))
             End Try
+            Dim aborted As Boolean = _abort
             _running = False
-            Raise(Sub() RaiseEvent DownloadCompleted(Me, New DownloadCompleteEventArgs(ok, _abort)))
+            Raise(Sub() RaiseEvent DownloadCompleted(Me, New DownloadCompleteEventArgs(ok, aborted)))
         End Sub
 
         ' Runs the handlers on the caller's thread, or on this worker when the caller had no

@@ -1,0 +1,47 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class ReadBook
+    Inherits System.Windows.Forms.UserControl
+
+    'UserControl 重写 Dispose，以清理组件列表。
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Windows 窗体设计器所必需的
+    Private components As System.ComponentModel.IContainer
+
+    '注意: 以下过程是 Windows 窗体设计器所必需的
+    '可以使用 Windows 窗体设计器修改它。
+    '不要使用代码编辑器修改它。
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.ReadList1 = New BestReader.ReadList()
+        Me.SuspendLayout()
+        '
+        'ReadList1
+        '
+        Me.ReadList1.Location = New System.Drawing.Point(0, 0)
+        Me.ReadList1.Name = "ReadList1"
+        Me.ReadList1.TabIndex = 0
+        '
+        'ReadBook
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.Black
+        Me.Controls.Add(Me.ReadList1)
+        Me.Name = "ReadBook"
+        Me.Size = New System.Drawing.Size(926, 715)
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents ReadList1 As BestReader.ReadList
+
+End Class
