@@ -19,7 +19,7 @@ Public Class BestReaderTests
         End Sub
     End Class
 
-    Private Shared Function WaitFor(ByVal condition As Func(Of Boolean), Optional ByVal seconds As Integer = 20) As Boolean
+    Friend Shared Function WaitFor(ByVal condition As Func(Of Boolean), Optional ByVal seconds As Integer = 20) As Boolean
         Dim deadline As Date = Now.AddSeconds(seconds)
         Dim context As QueueContext = CType(SynchronizationContext.Current, QueueContext)
         Do Until condition()
@@ -35,7 +35,7 @@ Public Class BestReaderTests
     End Function
 
     ' Starts the main form on its own thread against a new database file, then runs body there.
-    Private Shared Sub WithMainForm(ByVal body As Action(Of BestReader.frmMain))
+    Friend Shared Sub WithMainForm(ByVal body As Action(Of BestReader.frmMain))
         Dim failure As Exception = Nothing
         Dim t As New Thread(Sub()
                                 WindowsFormsSynchronizationContext.AutoInstall = False

@@ -55,6 +55,9 @@ Public Class IDGenerator
         intlength = 4
         idseq = 1
 
+        ' Read and step the counter as one: background saves (e.g. BestReader's chapter downloads)
+        ' run at the same time and would otherwise get the same ID.
+        SyncLock GetType(IDGenerator)
         ds = GetColIDData(SysParams, ColID)
         If ds.Tables(0).Rows.Count > 0 Then
             dr = ds.Tables(0).Rows(0)
@@ -65,6 +68,7 @@ Public Class IDGenerator
             idseq = Convert.ToInt32(dr("IDF_VALUE").ToString.Trim)
             UpdateData(SysParams, ColID, idseq + intStep)
         End If
+        End SyncLock
 
         If strPrefix.Trim <> "" Then
             strID = strID + strPrefix.Trim

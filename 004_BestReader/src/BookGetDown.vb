@@ -259,11 +259,11 @@ Public Class BookGetDown
                 ' Takes D_ID from the first returned row. An empty result throws and is reported
                 ' by the Catch below, before anything is queued.
                 Dim rdbid As String = Database.DataDowith_TDOWNLOAD(rParam, rBookType, rBookName, rBookAuthor, rBookType1, rSite, rSize, rCutNumber, rComment, rAddUser, Now().ToString).Tables(0).Rows(0)("D_ID").ToString
-                ' mRow comes from the count before the new row is added. With 3 rows, mRow becomes
-                ' 2 while the new row lands at index 3.
+                ' mRow comes from the count before the new row is added; stratDownFile, called once
+                ' the row is in, moves from there to the new row.
                 G_Main.PropertiesWindow.Download1.mRow = G_Main.PropertiesWindow.Download1.DVList.RowCount - 1
-                G_Main.PropertiesWindow.Download1.stratDownFile()
                 G_Main.PropertiesWindow.Download1.DVList.Rows.Add(G_Main.PropertiesWindow.Download1.ImageListFlag.Images(0), DVList.Rows(DVList.CurrentCell.RowIndex).Cells("名称").Value.ToString, DVList.Rows(DVList.CurrentCell.RowIndex).Cells("格式").Value.ToString, rdbid, DVList.Rows(DVList.CurrentCell.RowIndex).Cells("link").Tag.ToString, "", "0")
+                G_Main.PropertiesWindow.Download1.stratDownFile()
             End If
 
         Catch ex As Exception

@@ -32,6 +32,7 @@ Public Class Diary
         TrackBar2.Value = My.Settings.HalfHour
 
         iniDayview()
+        getTodayInfo(ToolStripLabel3.Text)
         ' The first tick disables the timer, so the initial database load runs once, after Load
         ' has returned.
         Timer1.Enabled = True

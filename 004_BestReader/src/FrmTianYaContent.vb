@@ -89,16 +89,15 @@ Public Class frmTianYaContent
                         frmswfctl.Show(G_Main.DockPanel)
                         frmswfctl.stratDownFile()
                     End If
-                    ' The parsed result is a list of "◆"-separated records. Only records
-                    ' containing "▓" become rows, and each needs at least seven "▓" fields. A
-                    ' shorter record throws, which stops the remaining rows of this page, but any
-                    ' next page already found is still followed.
+                    ' The parsed result is a list of "◆"-separated records. Only posts, whose
+                    ' header and body make seven "▓" fields, become rows; the six-field record of
+                    ' the page-link bar (no post time) is passed over.
                     Dim MsSearchArray() As String = m_DataNextPage.Split("◆")
                     Dim ListCount As Integer = 0
                     Dim next_page As String = ""
                     Try
                         For Each data As String In MsSearchArray
-                            If data.IndexOf("▓") > -1 Then
+                            If data.Split("▓").Length > 6 Then
                                 Dim readarray() As String = data.Split("▓")
                                 ' The next-page link comes from field 3 of the first valid record
                                 ' only.

@@ -40,14 +40,14 @@ Public Class MusicPlay
                 ' After the last row, sequential play wraps to row 0.
                 If (mIntPlay < Me.MusciDownload1.DVList.Rows.Count() - 1) Then
                     If My.Settings.Rand = True Then
-                        mIntPlay = New Random().Next(0, Me.MusciDownload1.DVList.Rows.Count() - 1)
+                        mIntPlay = New Random().Next(0, Me.MusciDownload1.DVList.Rows.Count())
                     Else
                         mIntPlay += 1
                     End If
                     startPlay(mIntPlay)
                 Else
                     If My.Settings.Rand = True Then
-                        mIntPlay = New Random().Next(0, Me.MusciDownload1.DVList.Rows.Count() - 1)
+                        mIntPlay = New Random().Next(0, Me.MusciDownload1.DVList.Rows.Count())
                     Else
                         mIntPlay = 0
                     End If

@@ -6,11 +6,13 @@ Public Class Sohu
     ''' </summary>
     Dim m_AsyncWorkerSearch As New System.ComponentModel.BackgroundWorker
     Private mIPage As Integer = 1
+    ' Field initializers run in declaration order, so mType is declared first and the first
+    ' request asks for ctp=1, the list the first header names.
+    Public mType As Integer = 1
     Public mSearchUrl As String = "http://lz.book.sohu.com/lz_top.php?ptp=0&stp=0&page=" & mIPage.ToString & "&pagesize=80&px=0&ctp=" & mType.ToString
     Private mSearchLink As String = ""
     Private mIRows As Integer = 0
     Private mRow As Integer = 0
-    Public mType As Integer = 1
     Private mTime As Integer = 0
     ''' <summary>
     ''' Must be set before a title is clicked; otherwise the search call throws and the error is

@@ -12,7 +12,8 @@ Public Class frmMain
         IOA.load_default_if_needed()
         createDatabase()
         Hotkey_Load()
-        ToolStripStatusLabel3.Text = Application.ProductVersion
+        ToolStripStatusLabel3.Text = My.Application.Info.Version.ToString
+        autoUpdate()
         CollectWindow1.Show(DockPanel, WeifenLuo.WinFormsUI.DockState.DockLeft)
         CollectWindow2.Show(DockPanel, WeifenLuo.WinFormsUI.DockState.DockLeft)
         CollectWindow1.Activate()
@@ -22,6 +23,17 @@ Public Class frmMain
         MyCollect1.startRunBGSearch()
         MyCollect2.startRunBGSearch()
         If My.Settings.Bak2 <> "" Then autoLogin()
+        getQuip(Nothing)
+        If Not G_VIP Then ADGetFlash.getADFlash()
+    End Sub
+    ''' <summary>
+    ''' When G_Version (the latest version) is newer than this one, AutoUpdate.exe beside the exe
+    ''' downloads the package frmUpdate offers (updatelog.txt state 0) and installs it.
+    ''' </summary>
+    Public Sub autoUpdate()
+        If G_Version = "" OrElse New Version(G_Version) <= New Version(ToolStripStatusLabel3.Text) Then Exit Sub
+        My.Computer.FileSystem.WriteAllText(IO.Path.Combine(sysParams(3), "updatelog.txt"), "0|http://updates.example/vip/" & G_Version & ".txt|最爱小说阅读器升级包V" & G_Version & "|BestReader.exe|BestReader", False, System.Text.Encoding.Default)
+        Process.Start(IO.Path.Combine(sysParams(3), "AutoUpdate.exe"))
     End Sub
     ''' <summary>
     ''' Builds the local database from BestReader.sql (beside the exe) when its file is absent.
@@ -101,25 +113,63 @@ Public Class frmMain
     ''' encrypted status-bar Tags.
     ''' </summary>
     Public Sub autoLogin()
-        Dim mSysPara() As String = {"S0001", My.Settings.Bak2, "", "", "GB", "HS0002", "0", ""}
-        mSysPara(2) = "server=" + DecryptContent(ToolStripStatusLabel.Tag.ToString, "YOUR_DECRYPTION_KEY") + ";Enlist=False;uid=" + DecryptContent(ToolStripStatusLabel2.Tag.ToString, "YOUR_DECRYPTION_KEY") + ";pwd=" + DecryptContent(ToolStripStatusLabel1.Tag.ToString, "YOUR_DECRYPTION_KEY") + ";database=" + DecryptContent(ToolStripStatusLabel2.Tag.ToString, "YOUR_DECRYPTION_KEY")
         Dim mBack As New DatabaseBackDo
         mBack.mType = "getRemoteXiaoshuo"
-        mBack.sysParamsRe = mSysPara
+        mBack.sysParamsRe = sysParamsRe()
         mBack.mSql = "SELECT USER_NAME, USER_CREDIT2, USER_REMARK FROM T_USER WHERE USER_CREDIT2 > 1000 OR (USER_NAME = '" & My.Settings.Bak2.Replace("'", "''") & "' AND USER_PASSWORD = '" & My.Settings.Bak3.Replace("'", "''") & "') ORDER BY USER_CREDIT2 DESC"
         mBack.startRunBGSearch()
     End Sub
+    Private Function sysParamsRe() As String()
+        Dim mSysPara() As String = {"S0001", My.Settings.Bak2, "", "", "GB", "HS0002", "0", ""}
+        mSysPara(2) = "server=" + DecryptContent(ToolStripStatusLabel.Tag.ToString, "YOUR_DECRYPTION_KEY") + ";Enlist=False;uid=" + DecryptContent(ToolStripStatusLabel2.Tag.ToString, "YOUR_DECRYPTION_KEY") + ";pwd=" + DecryptContent(ToolStripStatusLabel1.Tag.ToString, "YOUR_DECRYPTION_KEY") + ";database=" + DecryptContent(ToolStripStatusLabel2.Tag.ToString, "YOUR_DECRYPTION_KEY")
+        Return mSysPara
+    End Function
     ''' <summary>
-    ''' The boss key (config.ini, default Ctrl+G) minimises the window while it has the focus.
+    ''' Adds this session's ad-click points (ToolStripStatusLabel6.Tag) to the signed-in user's
+    ''' credit: "ShouGong_addFenShu" from the FenShu link, "addFenShu" on exit, which then ends the program.
+    ''' </summary>
+    Private Sub addFenShu(ByVal strType As String)
+        Dim mBack As New DatabaseBackDo
+        mBack.mType = strType
+        mBack.sysParamsRe = sysParamsRe()
+        mBack.mSql = "UPDATE T_USER SET USER_CREDIT2 = USER_CREDIT2 + " & CInt(ToolStripStatusLabel6.Tag.ToString) & " WHERE USER_NAME = '" & My.Settings.Bak2.Replace("'", "''") & "'"
+        mBack.startRunBGSearch()
+    End Sub
+    Private Sub FenShu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FenShu.Click
+        addFenShu("ShouGong_addFenShu")
+    End Sub
+    ''' <summary>
+    ''' While signed in with points not yet updated (FenShu shown), closing first credits them.
+    ''' </summary>
+    Private Sub frmMain_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        If FenShu.Visible And e.CloseReason <> CloseReason.ApplicationExitCall Then
+            e.Cancel = True
+            FenShu.Visible = False
+            addFenShu("addFenShu")
+        End If
+    End Sub
+    ''' <summary>
+    ''' The boss key (config.ini, default Ctrl+G) hides the window from anywhere and shows it again
+    ''' (RegisterHotKey, Windows only); where it cannot be registered it minimises the window while it has the focus.
     ''' </summary>
     Public Sub Hotkey_Load()
         IOA.get_Config(Startup_path + "config.ini")
         hotVkey_reg = hotVkey
         hotfsModifiers_reg = hotfsModifiers
+        Try
+            hotListener = New GlobalHotkeyListener(hotId, hotfsModifiers_reg, hotVkey_reg, New Threading.ManualResetEvent(False))
+        Catch ex As Exception
+            ShowStandardError(ex, "Hotkey_Load")
+        End Try
     End Sub
     Public Sub hotkey_unload()
+        If hotListener IsNot Nothing Then hotListener.DestroyHandle()
         hotVkey_reg = 0
         hotfsModifiers_reg = 0
+    End Sub
+    Private WithEvents hotListener As GlobalHotkeyListener
+    Private Sub hotListener_HotkeyPressed(ByVal sender As Object, ByVal e As HotkeyEventArgs) Handles hotListener.HotkeyPressed
+        Visible = Not Visible
     End Sub
     Private Sub frmMain_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Dim iModifiers As Integer = 0

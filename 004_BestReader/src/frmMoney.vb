@@ -397,7 +397,7 @@ Public Class frmMoney
             Dim strKey As String = ToolStripTextBox1.Text.Trim.Replace("'", "''")
             ' The alternatives pull in main records and children when either the main or one of
             ' its children matches the key. Results are drawn in flat view.
-            getMoneyList(SysParams, 1, " and IC_ID in (SELECT IC_ID FROM TIC_CRM WHERE (IC_CLASS=10 and (IC_TYPE LIKE '%" & strKey & "%') OR (IC_NAME LIKE '%" & strKey & "%') OR (IC_REMARK LIKE '%" & strKey & "%') OR (IC_NAME LIKE '%" & strKey & "%') OR (IC_PAYTYPE LIKE '%" & strKey & "%')))" & _
+            getMoneyList(SysParams, 1, " and (IC_ID in (SELECT IC_ID FROM TIC_CRM WHERE (IC_CLASS=10 and (IC_TYPE LIKE '%" & strKey & "%') OR (IC_NAME LIKE '%" & strKey & "%') OR (IC_REMARK LIKE '%" & strKey & "%') OR (IC_NAME LIKE '%" & strKey & "%') OR (IC_PAYTYPE LIKE '%" & strKey & "%')))" & _
                 " or " & _
                 " IC_ID in (SELECT IC_ID FROM TIC_CRM WHERE IC_ID in (SELECT ID_MAIN_ID FROM TIC_CRM WHERE IC_CLASS=11 and ((IC_TYPE LIKE '%" & strKey & "%') OR (IC_NAME LIKE '%" & strKey & "%') OR (IC_REMARK LIKE '%" & strKey & "%') OR (IC_NAME LIKE '%" & strKey & "%') OR (IC_PAYTYPE LIKE '%" & strKey & "%'))))" & _
                 " or " & _

@@ -441,6 +441,7 @@ Partial Class frmNovelConetnt
         'DVList
         '
         Me.DVList.AllowUserToAddRows = False
+        Me.DVList.AllowUserToDeleteRows = False
         Me.DVList.AllowUserToResizeColumns = False
         Me.DVList.AllowUserToResizeRows = False
         DataGridViewCellStyle6.BackColor = System.Drawing.Color.FromArgb(CType(CType(252, Byte), Integer), CType(CType(242, Byte), Integer), CType(CType(247, Byte), Integer))

@@ -159,4 +159,102 @@ Partial Public Class frmNovelConetnt
     Private Sub TextBox2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox2.TextChanged
 
     End Sub
+
+    ' 将所有的图片章节转换为文字: each picture chapter is looked up on the book's other sources (SameLink).
+    Private Sub AllTextToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AllTextToolStripMenuItem.Click, AllTextToolStripMenuItem1.Click
+        For i As Integer = 0 To DVList.RowCount - 1
+            If DVList.Rows(i).Cells(9).Value.ToString.IndexOf("images:▓") > -1 And _SameLink <> "" Then
+                Dim g As New getAllTextChap
+                g.Row = i
+                g.mfrmNovelConetnt = Me
+                g.URL = _SameLink
+                g.mName = DVList.Rows(i).Cells(1).Value.ToString
+                g.getChapList()
+            End If
+        Next
+    End Sub
+
+    ' 开启图片自动转换
+    Private Sub CloseImageToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CloseImageToolStripMenuItem.Click
+        CloseImageToolStripMenuItem.Checked = Not CloseImageToolStripMenuItem.Checked
+        If CloseImageToolStripMenuItem.Checked Then AllTextToolStripMenuItem_Click(Nothing, Nothing)
+    End Sub
+
+    Private Sub CopyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyToolStripMenuItem.Click
+        texteditorDetail.Copy()
+    End Sub
+
+    Private Sub PasteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PasteToolStripMenuItem.Click
+        texteditorDetail.Paste()
+    End Sub
+
+    Private Sub CutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CutToolStripMenuItem.Click
+        texteditorDetail.Cut()
+    End Sub
+
+    ' 查看图片: the picture chapter's page opens in WebBrowser1 over the text (Tag "1").
+    Private Sub ImageToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImageToolStripMenuItem.Click
+        If DVList.CurrentCell Is Nothing Then Return
+        WebBrowser1.Tag = "1"
+        ToolStripProgressBar1.Visible = True
+        WebBrowser1.BringToFront()
+        WebBrowser1.Navigate(DVList.Rows(DVList.CurrentCell.RowIndex).Cells(7).Value.ToString)
+    End Sub
+
+    Private Sub WebBrowser1_DocumentCompleted(ByVal sender As System.Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs) Handles WebBrowser1.DocumentCompleted
+        ToolStripProgressBar1.Visible = False
+    End Sub
+
+    Private Sub WebBrowser1_NewWindow(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles WebBrowser1.NewWindow
+        ' 已限制所有弹出窗口
+        e.Cancel = True
+    End Sub
+
+    ' A click on the picture progress shows the text again.
+    Private Sub ToolStripProgressBar1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripProgressBar1.Click
+        ToolStripProgressBar1.Visible = False
+        WebBrowser1.Tag = "0"
+        texteditorDetail.BringToFront()
+    End Sub
+
+    ' 修改内容 makes the text editable and shows 保存修改.
+    Private Sub ToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem2.Click
+        texteditorDetail.ReadOnly = False
+        ToolStripButton9.Visible = True
+    End Sub
+
+    ' 保存修改: the edited text goes back into the chapter's row and BC_CONTENT.
+    Private Sub ToolStripButton9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton9.Click
+        Dim iRow As Integer = DVList.CurrentCell.RowIndex
+        DVList.Rows(iRow).Cells(9).Value = texteditorDetail.Text
+        Database.update_BookTable("TBOOK_CONTENT", "BC_ID", DVList.Rows(iRow).Cells(11).Value.ToString, "BC_CONTENT", texteditorDetail.Text)
+        texteditorDetail.ReadOnly = True
+        ToolStripButton9.Visible = False
+    End Sub
+
+    ' 书签 toggles the current chapter's flag, as a click on its flag cell does.
+    Private Sub SaveToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveToolStripMenuItem.Click
+        If DVList.CurrentCell Is Nothing Then Return
+        Dim iRow As Integer = DVList.CurrentCell.RowIndex
+        DVList.CurrentCell = DVList.Rows(iRow).Cells(0)
+        DVList_CellClick(DVList, New DataGridViewCellEventArgs(0, iRow))
+    End Sub
+
+    ' 快乐阅读: the HTML page reader from the current chapter on.
+    Private Sub ToolStripButton6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton6.Click
+        If DVList.CurrentCell Is Nothing Then Return
+        Dim frm As New frmWebRead
+        frm.NewfrmNovelConetnt = Me
+        frm.ShowDialog()
+        frm.Dispose()
+    End Sub
+
+    Private Sub me_DockStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.DockStateChanged
+        ' As the other tabs: a floating tab is closed.
+        If IsFloat Then
+            G_Main.Focus()
+            Me.Visible = False
+            Me.Close()
+        End If
+    End Sub
 End Class

@@ -143,6 +143,8 @@ Public Class frmNovelConetnt
     Public Sub getDVlistData(ByVal ds As DataSet)
         Try
             If pictureBox1.Visible = True Then pictureBox1.Visible = False
+            ' The in-chapter search (getSearchData) filters this same DataSet.
+            mDS = ds
             If Not ds Is Nothing Then
                 If ds.Tables(0).Rows.Count > 0 Then
                     Dim fDVList As New Font(DVList.DefaultCellStyle.Font, FontStyle.Bold)
@@ -369,7 +371,7 @@ Public Class frmNovelConetnt
         frmScr.Dispose()
     End Sub
 
-    Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click, ToolStripMenuItem3.Click
+    Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click
         Try
             If DVList.Rows.Count < 1 Then Return
             If DVList.Rows(DVList.CurrentCell.RowIndex).Cells("bold").Value = "1" Then
@@ -671,7 +673,7 @@ Public Class frmNovelConetnt
                 fP.frmNC = Me
                 fP.Text = fName
                 fP.FileName = fName
-                fP.Show()
+                fP.ShowDialog()
                 fP.Dispose()
 
             End If
@@ -694,7 +696,7 @@ Public Class frmNovelConetnt
         End Try
     End Sub
 
-    Private Sub ToolStripButton6_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton6.Click, ToolStripMenuItem2.Click
+    Private Sub ToolStripButton6_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) 
         Dim frmR As New frmAllRead
         frmR.mfrmNovelConetnt = Me
         frmR.ShowDialog()

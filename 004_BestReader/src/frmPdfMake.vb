@@ -115,7 +115,11 @@ Public Class frmPdfMake
             ' The drive letter comes from the system directory, e.g. "C:\Windows\System32" gives
             ' "C:\Windows\Fonts\SIMSUN.TTC,1". ",1" picks face index 1 of the collection, and
             ' IDENTITY_H is needed for Chinese text.
-            Dim bfont As BaseFont = BaseFont.CreateFont(Strings.Left(System.Environment.SystemDirectory, 1) & ":\Windows\Fonts\SIMSUN.TTC,1", BaseFont.IDENTITY_H, BaseFont.NOT_EMBEDDED)
+            Dim strFont As String = Strings.Left(System.Environment.SystemDirectory, 1) & ":\Windows\Fonts\SIMSUN.TTC,1"
+            ' Where that file is missing (Mono), the first Chinese font fontconfig lists is used, or
+            ' else the built-in Helvetica, which has no Chinese glyphs.
+            If Not File.Exists(strFont.Replace(",1", "")) Then strFont = getChineseFont()
+            Dim bfont As BaseFont = BaseFont.CreateFont(strFont, If(strFont = BaseFont.HELVETICA, BaseFont.WINANSI, BaseFont.IDENTITY_H), BaseFont.NOT_EMBEDDED)
             Dim font As New Font(bfont, 12)
 
 
@@ -153,6 +157,20 @@ Public Class frmPdfMake
 
 
         Return True
+    End Function
+
+    Private Function getChineseFont() As String
+        Try
+            Dim p As Process = Process.Start(New ProcessStartInfo("fc-list", ":lang=zh file") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Dim strFile As String = p.StandardOutput.ReadLine()
+            p.WaitForExit()
+            If strFile IsNot Nothing Then
+                strFile = strFile.TrimEnd(":"c, " "c)
+                Return If(strFile.ToLower.EndsWith(".ttc"), strFile & ",0", strFile)
+            End If
+        Catch
+        End Try
+        Return BaseFont.HELVETICA
     End Function
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick

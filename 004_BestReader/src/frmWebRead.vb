@@ -326,8 +326,8 @@ Public Class frmWebRead
             ' this.
             _Start = _Start + My.Settings.HRRow
             Dim wwwFile As String = _Web.Replace("$Title$", "").Replace("$Left$", strLeft).Replace("$Right$", strRight).Replace("$LeftTitle$", strLetTitle).Replace("$RightTitle$", strRightTitle)
-            My.Computer.FileSystem.WriteAllText(AppDomain.CurrentDomain.BaseDirectory & "page\book.htm", wwwFile, False, System.Text.Encoding.Default)
-            WebBrowser1.Navigate(AppDomain.CurrentDomain.BaseDirectory & "page\book.htm")
+            My.Computer.FileSystem.WriteAllText(AppDomain.CurrentDomain.BaseDirectory & "Page\book.htm", wwwFile, False, System.Text.Encoding.Default)
+            WebBrowser1.Navigate(AppDomain.CurrentDomain.BaseDirectory & "Page\book.htm")
         Catch ex As Exception
             ShowStandardError(ex, "getNewContent")
         End Try
@@ -432,8 +432,8 @@ Public Class frmWebRead
             ' Only the look is redrawn. The pages on screen and _Start stay the same.
             getWebContent()
             Dim wwwFile As String = _Web.Replace("$Title$", "").Replace("$Left$", strLeft).Replace("$Right$", strRight).Replace("$LeftTitle$", strLetTitle).Replace("$RightTitle$", strRightTitle)
-            My.Computer.FileSystem.WriteAllText(AppDomain.CurrentDomain.BaseDirectory & "page\book.htm", wwwFile, False, System.Text.Encoding.Default)
-            WebBrowser1.Navigate(AppDomain.CurrentDomain.BaseDirectory & "page\book.htm")
+            My.Computer.FileSystem.WriteAllText(AppDomain.CurrentDomain.BaseDirectory & "Page\book.htm", wwwFile, False, System.Text.Encoding.Default)
+            WebBrowser1.Navigate(AppDomain.CurrentDomain.BaseDirectory & "Page\book.htm")
             Timer1.Enabled = My.Settings.HRAuto()
             If My.Settings.HRAllScream = False Then
                 ' The window is set to Normal first so that the working-area bounds take effect

@@ -12,5 +12,5 @@ Module modBas
     Public G_DataList As Integer = 0
     Public G_ADOK As Boolean = False
     Public G_AutoTXT As Boolean = False
-    Public G_AD_Open As Boolean = False
+    Public G_AD_Open As Boolean = True
 End Module

@@ -122,8 +122,8 @@ Public Class myCollect
                 iRows = 0
 
                 For Each ro As DataRow In ds.Tables(0).Select(strQuery)
-                    ' Links are lowercased and two hosts are rewritten for display only. The
-                    ' stored B_LINK is unchanged.
+                    ' Links are lowercased and two hosts are rewritten; the book is opened and
+                    ' checked for updates with this link. The stored B_LINK is unchanged.
                     Dim strLink As String = ro("B_LINK").ToString.ToLower.Replace("pashu8.com", "pashu.org")
                     strLink = strLink.Replace("zuilu.com", "bingdi.com")
                     ' Status "0" rows get icon 1 with an action that moves them into the formal
@@ -413,6 +413,7 @@ Public Class myCollect
                 Dim inID As Integer = 0
                 Dim strSql As String = ""
                 For iRow As Integer = DVList.Rows.Count - 1 To 0 Step -1
+                    DVList.Rows(iRow).Cells(0).Tag = "del"
                     If DVList.Rows(iRow).Cells(0).Tag.ToString = "del" Then
                         strSql = "delete from TBOOK_CONTENT where BC_BOOK='" & DVList.Rows(iRow).Cells(3).Value.ToString.Replace("'", "''") & "'"
                         AppDB.ExecuteSql(sysParams, strSql)

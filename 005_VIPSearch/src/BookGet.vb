@@ -330,8 +330,8 @@ Public Class BookGet
                             I = 3
                             While (I <= J)
                                 Dim StringFromMatch As String = StringMatches(2).Value
-                                ' getResult later strips "/List.htm" from this exact text to
-                                ' rebuild chapter links, so the two spellings must stay the same.
+                                ' getResult later strips "/List.htm" from this text to rebuild
+                                ' chapter links.
                                 strContent = getLink(StringFromMatch) & "/List.htm"
                                 Exit While
                             End While
@@ -1448,7 +1448,8 @@ Public Class BookGet
                 strSize = ""
             ElseIf URL.IndexOf("bookge") > 0 Then
                 strTitle = getNoHtmlText(Content)
-                strLink = URL.Replace("/List.htm", "") & "/" & getMidString(Content, "href=""", """ title")
+                ' Any case: the shelf (myCollect) hands the link back lowercased, "/list.htm".
+                strLink = Replace(URL, "/List.htm", "", , , CompareMethod.Text) & "/" & getMidString(Content, "href=""", """ title")
                 strTime = getMidString(Content, "更新时间:", "更新字数")
                 strSize = ""
             ElseIf URL.IndexOf("niubb") > 0 Then
