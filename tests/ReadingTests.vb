@@ -40,10 +40,11 @@ Public Class ReadingTests
     Private Shared mDone As New HashSet(Of Form)
     Private Shared mQueue As QueueContext
     Private Shared Sub AnswerDialogs(ByVal sender As Object, ByVal e As EventArgs)
-        ' A modal dialog's own loop does not drain the thread's queue, so its workers' completions run here.
+        ' A modal dialog's own loop does not drain the thread's queue, so its workers' completions are
+        ' handed to it (not run in this tick: Mono fires no tick of a timer whose tick is running).
         Dim work As Action = Nothing
         Do While mQueue.Pending.TryDequeue(work)
-            work()
+            BestReader.modBas.G_Main.BeginInvoke(work)
         Loop
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
             If TypeOf f Is BestReader.frmMain OrElse mDone.Contains(f) Then

@@ -62,36 +62,28 @@ Public Class ScreensTests
         fChap.Dispose()
     End Sub
 
-    ' The user table is on the sign-in server, which does not answer here: the name check ends
-    ' showing so, nothing is saved, and 注册 can be pressed again.
+    ' The user table is on the sign-in server, which is not there: with no answer (Nothing) the
+    ' name check and the insert end showing so, nothing is saved and 注册 can be pressed again; a
+    ' name already in the table is refused before any insert.
     <Fact>
-    Public Sub RegistrationWithoutTheServerEndsShowingTheFailure()
-        Dim main As New frmMain
+    Public Sub RegistrationShowsWhyItStopped()
         Dim userBefore As String = BestReader.My.MySettings.Default.Bak2
         Dim f As New frmReg
-        Dim waiting As Boolean = False
-        AddHandler f.Shown, Sub()
-                                f.TextBox1.Text = "newreader"
-                                f.TextBox2.Text = "secret"
-                                f.TextBox3.Text = "secret"
-                                f.OK.PerformClick()
-                                waiting = Not f.OK.Enabled
-                                Dim t As New Timer With {.Interval = 200}
-                                Dim deadline As Date = Now.AddSeconds(60)
-                                AddHandler t.Tick, Sub()
-                                                       If f.OK.Enabled OrElse Now > deadline Then
-                                                           t.Stop()
-                                                           f.Close()
-                                                       End If
-                                                   End Sub
-                                t.Start()
-                            End Sub
-        f.ShowDialog()
-        Assert.True(waiting)
+        f.TextBox1.Text = "Reader"
+        f.OK.Enabled = False
+        f.check_UserReg(Nothing)
         Assert.Equal("无法连接注册服务器，请稍后再试！", f.Label5.Text)
+        Assert.True(f.OK.Enabled)
+        Dim ds As New DataSet
+        ds.Tables.Add("T_USER").Columns.Add("USER_NAME")
+        ds.Tables(0).Rows.Add("reader ")
+        f.check_UserReg(ds)
+        Assert.Equal("该用户名已被注册，请换一个！", f.Label5.Text)
+        f.OK.Enabled = False
+        f.RegFinish(Nothing)
+        Assert.Equal("注册失败，无法连接注册服务器！", f.Label5.Text)
         Assert.True(f.OK.Enabled)
         Assert.Equal(userBefore, BestReader.My.MySettings.Default.Bak2)
         f.Dispose()
-        main.Dispose()
     End Sub
 End Class

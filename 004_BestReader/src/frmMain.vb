@@ -97,13 +97,13 @@ Public Class frmMain
         End If
     End Sub
     ''' <summary>
-    ''' The signed-in user's row (name Bak2) shows in the status bar; without it the user stays signed out.
+    ''' The signed-in user's row (name Bak2, password hash Bak3) shows in the status bar; without it the user stays signed out.
     ''' </summary>
     Public Sub getUserInfo(ByVal ds As DataSet)
         ToolStripStatusLabel1.Text = "未登录"
         FenShu.Visible = False
         If ds Is Nothing Then Exit Sub
-        For Each ro As DataRow In ds.Tables(0).Select("USER_NAME='" & My.Settings.Bak2.Replace("'", "''") & "'")
+        For Each ro As DataRow In ds.Tables(0).Select("USER_NAME='" & My.Settings.Bak2.Replace("'", "''") & "' AND USER_PASSWORD='" & My.Settings.Bak3.Replace("'", "''") & "'")
             ToolStripStatusLabel1.Text = My.Settings.Bak2 & " 积分:" & ro("USER_CREDIT2").ToString
             FenShu.Visible = True
         Next
@@ -116,7 +116,7 @@ Public Class frmMain
         Dim mBack As New DatabaseBackDo
         mBack.mType = "getRemoteXiaoshuo"
         mBack.sysParamsRe = sysParamsRe()
-        mBack.mSql = "SELECT USER_NAME, USER_CREDIT2, USER_REMARK FROM T_USER WHERE USER_CREDIT2 > 1000 OR (USER_NAME = '" & My.Settings.Bak2.Replace("'", "''") & "' AND USER_PASSWORD = '" & My.Settings.Bak3.Replace("'", "''") & "') ORDER BY USER_CREDIT2 DESC"
+        mBack.mSql = "SELECT USER_NAME, USER_CREDIT2, USER_REMARK, USER_PASSWORD FROM T_USER ORDER BY USER_CREDIT2 DESC"
         mBack.startRunBGSearch()
     End Sub
     Private Function sysParamsRe() As String()
