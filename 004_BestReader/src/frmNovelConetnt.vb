@@ -696,7 +696,7 @@ Public Class frmNovelConetnt
         End Try
     End Sub
 
-    Private Sub ToolStripButton6_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) 
+    Private Sub ToolStripButton6_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim frmR As New frmAllRead
         frmR.mfrmNovelConetnt = Me
         frmR.ShowDialog()
