@@ -56,6 +56,14 @@ Public Class DbTests
     End Sub
 
     <Fact>
+    Public Sub BestReadersTBOOKPathInsertsThenUpdatesByID()
+        Dim id As String = BestReader.Database.DataDowith_TBOOK(sp, "", "三国", "罗贯中", "", "历史", "", "", "第一章", "", "", "http://x/List.htm", "0", "0", "1", sp(1), Now.ToString, "").Tables(0).Rows(0)("B_ID").ToString
+        BestReader.Database.DataDowith_TBOOK(sp, id, "三国", "罗贯中", "", "历史", "", "", "第二章", "", "", "http://x/List.htm", "0", "0", "1", sp(1), Now.ToString, "1|0")
+        Dim r As DataRow = Rows("select * from TBOOK")(0)
+        Assert.Equal({id, "第二章", "1|0", "tester"}, {r("B_ID").ToString, r("B_NEW_CHAP").ToString, r("B_DOWITH").ToString, r("B_USER").ToString})
+    End Sub
+
+    <Fact>
     Public Sub IDsTakePrefixLengthAndStepFromTIDF()
         AppDB.ExecuteSql(sp, "update TIDF set IDF_PREFIX='X', IDF_SUFFIX='Z', IDF_LENGTH=3, IDF_VALUE=7, IDF_STEP=5 where IDF_COL='M_ID'")
         Assert.Equal("X012Z", IDGenerator.GenerateID(sp, "M_ID"))
