@@ -35,7 +35,6 @@ Partial Class frmMain
         Me.ToolsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.MoneyToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.DiaryToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.WebReadToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.KeyConfigToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.HelpToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.UpdateToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -107,7 +106,7 @@ Partial Class frmMain
         '
         'ToolsToolStripMenuItem
         '
-        Me.ToolsToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MoneyToolStripMenuItem, Me.DiaryToolStripMenuItem, Me.WebReadToolStripMenuItem, Me.KeyConfigToolStripMenuItem})
+        Me.ToolsToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MoneyToolStripMenuItem, Me.DiaryToolStripMenuItem, Me.KeyConfigToolStripMenuItem})
         Me.ToolsToolStripMenuItem.Name = "ToolsToolStripMenuItem"
         Me.ToolsToolStripMenuItem.Text = "工具"
         '
@@ -120,11 +119,6 @@ Partial Class frmMain
         '
         Me.DiaryToolStripMenuItem.Name = "DiaryToolStripMenuItem"
         Me.DiaryToolStripMenuItem.Text = "工作日志"
-        '
-        'WebReadToolStripMenuItem
-        '
-        Me.WebReadToolStripMenuItem.Name = "WebReadToolStripMenuItem"
-        Me.WebReadToolStripMenuItem.Text = "快乐阅读"
         '
         'KeyConfigToolStripMenuItem
         '
@@ -247,7 +241,6 @@ Partial Class frmMain
         Me.Controls.Add(Me.DockPanel)
         Me.Controls.Add(Me.StatusStrip1)
         Me.Controls.Add(Me.MenuStrip1)
-        Me.KeyPreview = True
         Me.MainMenuStrip = Me.MenuStrip1
         Me.Name = "frmMain"
         Me.Text = "最爱小说阅读器"
@@ -271,7 +264,6 @@ Partial Class frmMain
     Friend WithEvents ToolsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MoneyToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents DiaryToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents WebReadToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents KeyConfigToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents HelpToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents UpdateToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

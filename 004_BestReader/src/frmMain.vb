@@ -150,7 +150,7 @@ Public Class frmMain
     End Sub
     ''' <summary>
     ''' The boss key (config.ini, default Ctrl+G) hides the window from anywhere and shows it again
-    ''' (RegisterHotKey, Windows only); where it cannot be registered it minimises the window while it has the focus.
+    ''' (RegisterHotKey, Windows only); where it cannot be registered the failure is logged.
     ''' </summary>
     Public Sub Hotkey_Load()
         IOA.get_Config(Startup_path + "config.ini")
@@ -170,11 +170,6 @@ Public Class frmMain
     Private WithEvents hotListener As GlobalHotkeyListener
     Private Sub hotListener_HotkeyPressed(ByVal sender As Object, ByVal e As HotkeyEventArgs) Handles hotListener.HotkeyPressed
         Visible = Not Visible
-    End Sub
-    Private Sub frmMain_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        Dim iModifiers As Integer = 0
-        map_Visual_to_Modifier(iModifiers, e.Alt, e.Control, e.Shift)
-        If e.KeyCode = hotVkey_reg And iModifiers = hotfsModifiers_reg Then WindowState = FormWindowState.Minimized
     End Sub
     Public Sub ToolStripStatusLabel5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripStatusLabel5.Click
         If ToolStripStatusLabel5.Tag.ToString <> "" Then Process.Start(ToolStripStatusLabel5.Tag.ToString)
@@ -221,13 +216,6 @@ Public Class frmMain
             frm.Text = DiaryToolStripMenuItem.Text
             frm.Tag = "diary"
             frm.Show(DockPanel)
-        End If
-    End Sub
-    Private Sub WebReadToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WebReadToolStripMenuItem.Click
-        If TypeOf DockPanel.ActiveDocument Is frmNovelConetnt Then
-            Dim frm As New frmWebRead
-            frm.NewfrmNovelConetnt = DockPanel.ActiveDocument
-            frm.Show()
         End If
     End Sub
     Private Sub KeyConfigToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KeyConfigToolStripMenuItem.Click
