@@ -24,10 +24,6 @@ Public Class MyDesk
     ''' </summary>
     Public Sub NewToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewToolStripMenuItem.Click
         Try
-            If My.Settings.Bak2 = "" Then
-                MsgBox("请先登录！", MsgBoxStyle.Information, "新建书桌")
-                Exit Sub
-            End If
             Dim strName As String = InputBox("请输入书桌的名称：", "新建书桌").Trim
             If strName = "" Then Exit Sub
             Dim strType As String = "0"
