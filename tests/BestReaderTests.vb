@@ -140,4 +140,27 @@ Public Class BestReaderTests
                          Assert.Equal("12|3480", f.MyCollect1.mDS.Tables(0).Select("B_ID='" & id & "'")(0)("B_DOWITH"))
                      End Sub)
     End Sub
+
+    ' A first start (no user.config yet, in a folder of the test's own), a save as 阅读设置's 确定 makes,
+    ' and the next start's read: the settings the save did not touch come back with their defaults.
+    <Fact>
+    Public Sub SettingsKeepTheirDefaultsAfterASaveAndARestart()
+        Dim dir As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+        Dim dataHome As String = Environment.GetEnvironmentVariable("XDG_DATA_HOME")
+        Environment.SetEnvironmentVariable("XDG_DATA_HOME", dir)
+        Try
+            Dim s As New BestReader.My.MySettings
+            s.ReadShowTitle = False
+            s.Save()
+            s.Reload()
+            Assert.Equal("16", s.HRSize)
+            Assert.Equal("宋体", s.HRFont)
+            Assert.Equal("2", s.ImageModel)
+            Assert.Equal(Color.Black, s.TextColor)
+            Assert.False(s.ReadShowTitle)
+        Finally
+            Environment.SetEnvironmentVariable("XDG_DATA_HOME", dataHome)
+            Directory.Delete(dir, True)
+        End Try
+    End Sub
 End Class

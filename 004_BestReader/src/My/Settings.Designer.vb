@@ -41,6 +41,14 @@ Namespace My
             End Get
         End Property
         
+        'Mono's settings provider writes a setting that holds its default, or was not read in this session, as an empty value: read each one and write a default as its own text.
+        Private Sub MySettings_SettingsSaving(ByVal sender As Object, ByVal e As Global.System.ComponentModel.CancelEventArgs) Handles Me.SettingsSaving
+            For Each value As Global.System.Configuration.SettingsPropertyValue In Me.PropertyValues
+                Dim current As Object = value.PropertyValue
+                If value.UsingDefaultValue Then value.SerializedValue = value.Property.DefaultValue
+            Next
+        End Sub
+        
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("")>  _
