@@ -283,6 +283,7 @@ Public Class ToolsTests
                                                                                  End Sub)
                                                          a.LinkLabel7.Links(0).Enabled = True
                                                          Raise(a, "LinkLabel7_LinkClicked", a.LinkLabel7, New LinkLabelLinkClickedEventArgs(a.LinkLabel7.Links(0)))
+                                                         Assert.Equal({"收入", "支出"}, a.PowerComboBox3.Items.Cast(Of String)())
                                                          a.PowerComboBox2.SelectedIndex = 1
                                                          a.TextBoxReamark.Text = "出差"
                                                          EnterLine(a, 0, True, "稿费", "100", "现金")

@@ -569,10 +569,10 @@ Public Class frmMoneyAdd
         mt.ShowDialog()
         ' Both links open the same dialog, and the lists reload only when it reports OK.
         If mt.booOK Then
-            PowerComboBox3.Items.Clear()
+            ComboBoxType.Items.Clear()
             For Each str As String In My.Settings.Bak5.Split("|"c)
                 If str.Trim() <> "" Then
-                    PowerComboBox3.Items.Add(str)
+                    ComboBoxType.Items.Add(str)
                 End If
             Next
             ComboBoxType.Items.Clear()
