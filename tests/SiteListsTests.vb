@@ -184,12 +184,14 @@ Public Class SiteListsTests
     End Sub
 
     ' The slide show's folder, AppDomain.CurrentDomain.BaseDirectory & "swf\" as frmSwf builds it
-    ' (the test runner's base folder has no trailing separator), with the player file that ships
-    ' in swf\ beside the program.
+    ' (the test runner's base folder has no trailing separator), with the player file and the mode
+    ' templates that ship in swf\ beside the program.
     Private Shared Function SlideShowFolder() As String
         Dim swf As String = AppDomain.CurrentDomain.BaseDirectory & "swf\"
         Directory.CreateDirectory(swf)
-        If Not File.Exists(swf & "monoslideshow.swf") Then File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "swf", "monoslideshow.swf"), swf & "monoslideshow.swf")
+        For Each name As String In {"monoslideshow.swf", "1.xml", "2.xml"}
+            If Not File.Exists(swf & name) Then File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "swf", name), swf & name)
+        Next
         Return swf
     End Function
 
@@ -265,6 +267,13 @@ Public Class SiteListsTests
                                     Assert.Equal("http://img.daqi.com/pic/a1.jpg|http://img.daqi.com/pic/a2.jpg|", show.mImage)
                                     Assert.Equal({1, 9, 9}, File.ReadAllBytes(gallery & "images\a1.jpg").Select(Function(b) CInt(b)).ToArray())
                                     Assert.True(File.Exists(gallery & "monoslideshow.swf"))
+                                    ' Each mode (白底, 黑底) fills its template into the gallery's monoslideshow.xml and gives the player its movie.
+                                    For Each mode As ToolStripItem In {show.ToolStripMenuItem2, show.ToolStripMenuItem3}
+                                        File.Delete(gallery & "monoslideshow.xml")
+                                        mode.PerformClick()
+                                        Assert.Contains("<img src=""a2.jpg""", File.ReadAllText(gallery & "monoslideshow.xml"))
+                                        Assert.Equal(gallery & "monoslideshow.swf", show.Panel1.Controls.OfType(Of AxShockwaveFlashObjects.AxShockwaveFlash)().Single().Movie)
+                                    Next
                                 End Sub)
         End Using
         Directory.Delete(gallery, True)
