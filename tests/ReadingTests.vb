@@ -103,12 +103,13 @@ Public Class ReadingTests
         If failure IsNot Nothing Then Throw New Exception(failure.ToString())
     End Sub
 
-    ' A web book of three chapters (BC_SORT 1..3, unread) on the shelf; returns its B_ID.
+    ' A web book of three chapters (20-digit BC_SORT keys as the program writes them, unread) on the
+    ' shelf; returns its B_ID.
     Private Shared Function AddBook(ByVal name As String, ByVal status As String, Optional ByVal type As String = "历史", Optional ByVal size As Integer = 40) As String
         Dim sp As String() = BestReader.modBas.sysParams
         Dim id As String = AppDB.AddNew(sp, "TBOOK", "B_ID", {"B_NAME〓" & name, "B_TYPE〓" & type, "B_LINK〓http://book.example/" & name & "/", "B_STATUS〓" & status, "B_FLAG〓0", "B_DOWITH〓", "B_REMARK〓", "B_BIGTYPE〓", "B_CREATE_DATE〓2020-01-02 03:04:05"}).Tables(0).Rows(0)("B_ID").ToString
         For i As Integer = 1 To 3
-            AppDB.AddNew(sp, "TBOOK_CONTENT", "BC_ID", {"BC_BOOK〓" & id, "BC_TITLE〓第" & i & "章", "BC_CONTENT〓" & name & "第" & i & "章的正文。" & StrDup(size, "字") & vbCrLf & "第二段。", "BC_SIZE〓10", "BC_SCROE〓0", "BC_DATE〓", "BC_BOLD〓1", "BC_FLAG〓0", "BC_STATUS〓1", "BC_SORT〓" & i, "BC_LINK〓http://book.example/" & name & "/" & i & ".html"})
+            AppDB.AddNew(sp, "TBOOK_CONTENT", "BC_ID", {"BC_BOOK〓" & id, "BC_TITLE〓第" & i & "章", "BC_CONTENT〓" & name & "第" & i & "章的正文。" & StrDup(size, "字") & vbCrLf & "第二段。", "BC_SIZE〓10", "BC_SCROE〓0", "BC_DATE〓", "BC_BOLD〓1", "BC_FLAG〓0", "BC_STATUS〓1", "BC_SORT〓2020010203040500000" & i, "BC_LINK〓http://book.example/" & name & "/" & i & ".html"})
         Next
         Return id
     End Function
@@ -172,8 +173,8 @@ Public Class ReadingTests
                          book.DVList_CellClick(book.DVList, New DataGridViewCellEventArgs(0, 1))
                          Assert.Equal("1", Cell("SELECT BC_FLAG FROM TBOOK_CONTENT WHERE BC_TITLE='第2章' AND BC_BOOK='" & id & "'"))
                          Assert.Equal(Color.Red, book.DVList.Rows(1).DefaultCellStyle.ForeColor)
-                         book.DVList_CellClick(book.DVList, New DataGridViewCellEventArgs(1, -1))
-                         Assert.Equal("第3章", book.DVList.Rows(0).Cells(1).Value)
+                         Raise(book.DVList, "OnColumnHeaderMouseClick", New DataGridViewCellMouseEventArgs(1, -1, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))
+                         Assert.Equal("第3章,第2章,第1章", String.Join(",", book.DVList.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(1).Value)))
                          book.DVList.ClearSelection()
                          book.DVList.CurrentCell = book.DVList.Rows(0).Cells(0)
                          book.DVList.Rows(0).Cells(0).Selected = True
@@ -353,26 +354,31 @@ Public Class ReadingTests
                      End Sub)
     End Sub
 
-    ' 体验阅读 from the chapter, and the auto-read overlay (frmScreen + frmScreenRead).
+    ' 体验阅读 from the chapter: two pages of it, the next two after 下一页; and the auto-read overlay
+    ' (frmScreen + frmScreenRead).
     <Fact>
     Public Sub ExperienceReaderAndAutoReadOverlayShowTheChapter()
         WithMainForm(Sub(f, dir)
-                         AddBook("镜花", "1", size:=1500)
+                         AddBook("镜花", "1", size:=10000)
                          f.MyCollect1.startRunBGSearch()
                          Assert.True(WaitFor(Function() f.MyCollect1.DVList.RowCount = 1))
                          Dim book As BestReader.frmNovelConetnt = OpenFromShelf(f, 0)
-                         ' The pages themselves come from SendKeys {PGDN} moving RichTextBox0's caret, which
-                         ' Mono does not do (Windows only): the spread stays empty here, the page count turns.
                          Dim title As String = Nothing
+                         Dim pages As New List(Of String)
                          mOnForm = Function(x)
                                        Dim r As BestReader.frmAllRead = TryCast(x, BestReader.frmAllRead)
                                        If r Is Nothing OrElse r.mSavePage < 1 Then Return False
                                        title = r.ToolStripStatusLabel4.Text & "|" & r.AllRead1.RichTextBox0.Text.Substring(0, 5)
+                                       pages.AddRange({r.AllRead1.RichTextBox1.Text, r.AllRead1.RichTextBox2.Text})
+                                       r.ToolStripStatusLabel1.PerformClick()
+                                       pages.AddRange({r.AllRead1.RichTextBox1.Text, r.AllRead1.RichTextBox2.Text, r.AllRead1.RichTextBox0.Text})
                                        r.ToolStripStatusLabel2.PerformClick()
                                        Return True
                                    End Function
                          book.ToolStripMenuItem4.PerformClick()
                          Assert.Equal("镜花|镜花第1章", title)
+                         Assert.DoesNotContain("", pages)
+                         Assert.Contains(String.Concat(pages.Take(4)), pages(4))
                          Dim overlay As String = Nothing
                          mOnForm = Function(x)
                                        Dim r As BestReader.frmScreenRead = TryCast(x, BestReader.frmScreenRead)

@@ -1,5 +1,5 @@
 ''' <summary>
-''' 双页阅读：RichTextBox0 装全部文字，和左页一样大、压在左页下面，frmAllRead 每次向它发 PGDN，
+''' 双页阅读：RichTextBox0 装全部文字，和左页一样大、压在左页下面，frmAllRead 每次把它的光标下移一屏（PageKey），
 ''' 把翻过的一屏抄到左页 RichTextBox1、再一屏抄到右页 RichTextBox2；Label3 显示翻到第几次。
 ''' </summary>
 Public Class AllRead

@@ -61,26 +61,23 @@ Public Class frmAllRead
         End If
         AllRead1.RichTextBox0.Focus()
         ' RichTextBox0 is the page source. Each PGDN moves its caret one screen, and the text
-        ' between the caret positions before and after becomes one page. Mid is 1-based and
-        ' rejects a start of 0, hence the clamp to 1.
+        ' between the caret positions before and after becomes one page. Mid is 1-based, hence
+        ' the + 1 to the 0-based caret position.
         Dim iStart As Integer = AllRead1.RichTextBox0.SelectionStart
-        If iStart = 0 Then iStart = 1
-        ' SendKeys goes to the focused control, so RichTextBox0 must hold focus. DoEvents lets the
-        ' key be processed before SelectionStart is read.
-        SendKeys.Send("{PGDN}")
+        PageKey(AllRead1.RichTextBox0, 1)
         Application.DoEvents()
         Dim iEnd As Integer = AllRead1.RichTextBox0.SelectionStart
         If iEnd = 0 Then iEnd = 1
 
-        AllRead1.RichTextBox1.Text = Mid(AllRead1.RichTextBox0.Text, iStart, iEnd - iStart)
+        AllRead1.RichTextBox1.Text = Mid(AllRead1.RichTextBox0.Text, iStart + 1, iEnd - iStart)
         iStart = iEnd
         ' A second screen fills the right page, so one call turns two pages.
-        SendKeys.Send("{PGDN}")
+        PageKey(AllRead1.RichTextBox0, 1)
         Application.DoEvents()
         iEnd = AllRead1.RichTextBox0.SelectionStart
         If iEnd = 0 Then iEnd = 1
 
-        AllRead1.RichTextBox2.Text = Mid(AllRead1.RichTextBox0.Text, iStart, iEnd - iStart)
+        AllRead1.RichTextBox2.Text = Mid(AllRead1.RichTextBox0.Text, iStart + 1, iEnd - iStart)
     End Sub
 
     Private Sub frmAllRead_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
@@ -252,7 +249,7 @@ Public Class frmAllRead
             ' sends four PGDN presses before NextPage shows the following spread.
             For i = 0 To mSavePage
                 AllRead1.RichTextBox0.Focus()
-                SendKeys.Send("{PGDN}")
+                PageKey(AllRead1.RichTextBox0, 1)
                 Application.DoEvents()
             Next
         End If
@@ -289,7 +286,7 @@ Public Class frmAllRead
         ' shown.
         For i = 0 To 3
             AllRead1.RichTextBox0.Focus()
-            SendKeys.Send("{PGUP}")
+            PageKey(AllRead1.RichTextBox0, -1)
             Application.DoEvents()
         Next
         NextPage()

@@ -223,6 +223,11 @@ Public Class frmNovelConetnt
         End With
     End Sub
 
+    ' Mono raises a header click as ColumnHeaderMouseClick only, not as CellClick with row -1.
+    Private Sub DVList_ColumnHeaderMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DVList.ColumnHeaderMouseClick
+        DVList_CellClick(sender, New DataGridViewCellEventArgs(e.ColumnIndex, -1))
+    End Sub
+
     Public Sub DVList_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DVList.CellClick
         Try
             Try
@@ -242,11 +247,11 @@ Public Class frmNovelConetnt
                             ' and clears it.
                             If Not Me.DVList.Columns(6).Tag Is Nothing Then
                                 Me.DVList.Columns(6).Tag = Nothing
-                                Me.DVList.Sort(Me.DVList.Columns(6), System.ComponentModel.ListSortDirection.Ascending)
+                                SortByText(Me.DVList, 6, System.ComponentModel.ListSortDirection.Ascending)
                                 DVList.Columns(1).HeaderText = "标题 ↑"
                             Else
                                 Me.DVList.Columns(6).Tag = ""
-                                Me.DVList.Sort(Me.DVList.Columns(6), System.ComponentModel.ListSortDirection.Descending)
+                                SortByText(Me.DVList, 6, System.ComponentModel.ListSortDirection.Descending)
                                 DVList.Columns(1).HeaderText = "标题 ↓"
                             End If
                         End If
@@ -345,7 +350,7 @@ Public Class frmNovelConetnt
             ' Space pages down, Right goes to the next chapter, Left to the previous one, and
             ' Enter toggles the chapter list.
             If e.KeyCode = Keys.Space Then
-                SendKeys.Send("{PGDN}")
+                PageKey(texteditorDetail, 1)
             ElseIf e.KeyCode = Keys.Right Then
                 ToolStripButton4_Click(Nothing, Nothing)
             ElseIf e.KeyCode = Keys.Left Then
@@ -766,10 +771,9 @@ Public Class frmNovelConetnt
         Try
             texteditorDetail.Focus()
             Dim iStart As Integer = texteditorDetail.SelectionStart
-            ' PgDn is sent to the focused text box. DoEvents lets the key be processed before the
-            ' caret is compared. If the caret did not move, the page is at the end and the next
-            ' chapter is loaded.
-            SendKeys.Send("{PGDN}")
+            ' The caret moves one screen down. If it did not move, the page is at the end and the
+            ' next chapter is loaded.
+            PageKey(texteditorDetail, 1)
             Application.DoEvents()
             If iStart = texteditorDetail.SelectionStart Then ToolStripButton4_Click(Nothing, Nothing)
         Catch ex As Exception
