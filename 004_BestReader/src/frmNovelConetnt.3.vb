@@ -184,12 +184,14 @@ Partial Public Class frmNovelConetnt
         texteditorDetail.Copy()
     End Sub
 
+    ' Mono's RichTextBox pastes garbage for Chinese text and cuts from read-only text: the clipboard's
+    ' text goes in as the selection, and neither changes the text while it is read-only.
     Private Sub PasteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PasteToolStripMenuItem.Click
-        texteditorDetail.Paste()
+        If Not texteditorDetail.ReadOnly Then texteditorDetail.SelectedText = Clipboard.GetText()
     End Sub
 
     Private Sub CutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CutToolStripMenuItem.Click
-        texteditorDetail.Cut()
+        If Not texteditorDetail.ReadOnly Then texteditorDetail.Cut()
     End Sub
 
     ' 查看图片: the picture chapter's page opens in WebBrowser1 over the text (Tag "1").
