@@ -116,8 +116,9 @@ Public Class frmPdfMake
             ' "C:\Windows\Fonts\SIMSUN.TTC,1". ",1" picks face index 1 of the collection, and
             ' IDENTITY_H is needed for Chinese text.
             Dim strFont As String = Strings.Left(System.Environment.SystemDirectory, 1) & ":\Windows\Fonts\SIMSUN.TTC,1"
-            ' Where that file is missing (Mono), the first Chinese font fontconfig lists is used, or
-            ' else the built-in Helvetica, which has no Chinese glyphs.
+            ' Where that file is missing (Mono), the first font fontconfig lists for Chinese and English
+            ' (so with Latin letters and digits) is used, or else the built-in Helvetica, which has no
+            ' Chinese glyphs.
             If Not File.Exists(strFont.Replace(",1", "")) Then strFont = getChineseFont()
             Dim bfont As BaseFont = BaseFont.CreateFont(strFont, If(strFont = BaseFont.HELVETICA, BaseFont.WINANSI, BaseFont.IDENTITY_H), BaseFont.NOT_EMBEDDED)
             Dim font As New Font(bfont, 12)
@@ -161,7 +162,7 @@ Public Class frmPdfMake
 
     Private Function getChineseFont() As String
         Try
-            Dim p As Process = Process.Start(New ProcessStartInfo("fc-list", ":lang=zh file") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Dim p As Process = Process.Start(New ProcessStartInfo("fc-list", ":lang=zh:lang=en file") With {.UseShellExecute = False, .RedirectStandardOutput = True})
             Dim strFile As String = p.StandardOutput.ReadLine()
             p.WaitForExit()
             If strFile IsNot Nothing Then
