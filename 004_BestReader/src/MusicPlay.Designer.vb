@@ -82,7 +82,7 @@ Partial Class MusicPlay
         Me.l9.ForeColor = System.Drawing.Color.FromArgb(CType(CType(210, Byte), Integer), CType(CType(235, Byte), Integer), CType(CType(245, Byte), Integer))
         Me.l9.Location = New System.Drawing.Point(3, 125)
         Me.l9.Name = "l9"
-        Me.l9.Size = New System.Drawing.Size(245, 12)
+        Me.l9.Size = New System.Drawing.Size(245, 15)
         Me.l9.TabIndex = 8
         Me.l9.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
@@ -95,7 +95,7 @@ Partial Class MusicPlay
         Me.l8.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(140, Byte), Integer), CType(CType(193, Byte), Integer))
         Me.l8.Location = New System.Drawing.Point(3, 110)
         Me.l8.Name = "l8"
-        Me.l8.Size = New System.Drawing.Size(245, 12)
+        Me.l8.Size = New System.Drawing.Size(245, 15)
         Me.l8.TabIndex = 7
         Me.l8.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
@@ -108,7 +108,7 @@ Partial Class MusicPlay
         Me.l7.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(140, Byte), Integer), CType(CType(193, Byte), Integer))
         Me.l7.Location = New System.Drawing.Point(3, 95)
         Me.l7.Name = "l7"
-        Me.l7.Size = New System.Drawing.Size(245, 12)
+        Me.l7.Size = New System.Drawing.Size(245, 15)
         Me.l7.TabIndex = 6
         Me.l7.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
@@ -120,7 +120,7 @@ Partial Class MusicPlay
         Me.l6.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(140, Byte), Integer), CType(CType(193, Byte), Integer))
         Me.l6.Location = New System.Drawing.Point(3, 80)
         Me.l6.Name = "l6"
-        Me.l6.Size = New System.Drawing.Size(245, 12)
+        Me.l6.Size = New System.Drawing.Size(245, 15)
         Me.l6.TabIndex = 5
         Me.l6.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
@@ -132,7 +132,7 @@ Partial Class MusicPlay
         Me.l5.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(100, Byte), Integer), CType(CType(153, Byte), Integer))
         Me.l5.Location = New System.Drawing.Point(3, 65)
         Me.l5.Name = "l5"
-        Me.l5.Size = New System.Drawing.Size(245, 12)
+        Me.l5.Size = New System.Drawing.Size(245, 15)
         Me.l5.TabIndex = 4
         Me.l5.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
@@ -145,7 +145,7 @@ Partial Class MusicPlay
         Me.l4.ForeColor = System.Drawing.Color.DarkOrange
         Me.l4.Location = New System.Drawing.Point(3, 50)
         Me.l4.Name = "l4"
-        Me.l4.Size = New System.Drawing.Size(245, 12)
+        Me.l4.Size = New System.Drawing.Size(245, 15)
         Me.l4.TabIndex = 3
         Me.l4.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
@@ -157,7 +157,7 @@ Partial Class MusicPlay
         Me.l3.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(140, Byte), Integer), CType(CType(193, Byte), Integer))
         Me.l3.Location = New System.Drawing.Point(3, 35)
         Me.l3.Name = "l3"
-        Me.l3.Size = New System.Drawing.Size(245, 12)
+        Me.l3.Size = New System.Drawing.Size(245, 15)
         Me.l3.TabIndex = 2
         Me.l3.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
@@ -169,7 +169,7 @@ Partial Class MusicPlay
         Me.l2.ForeColor = System.Drawing.Color.FromArgb(CType(CType(126, Byte), Integer), CType(CType(197, Byte), Integer), CType(CType(224, Byte), Integer))
         Me.l2.Location = New System.Drawing.Point(3, 20)
         Me.l2.Name = "l2"
-        Me.l2.Size = New System.Drawing.Size(245, 12)
+        Me.l2.Size = New System.Drawing.Size(245, 15)
         Me.l2.TabIndex = 1
         Me.l2.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
@@ -181,7 +181,7 @@ Partial Class MusicPlay
         Me.l1.ForeColor = System.Drawing.Color.FromArgb(CType(CType(210, Byte), Integer), CType(CType(235, Byte), Integer), CType(CType(245, Byte), Integer))
         Me.l1.Location = New System.Drawing.Point(3, 5)
         Me.l1.Name = "l1"
-        Me.l1.Size = New System.Drawing.Size(245, 12)
+        Me.l1.Size = New System.Drawing.Size(245, 15)
         Me.l1.TabIndex = 0
         Me.l1.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
