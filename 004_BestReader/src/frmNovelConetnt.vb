@@ -223,9 +223,9 @@ Public Class frmNovelConetnt
         End With
     End Sub
 
-    ' Mono raises a header click as ColumnHeaderMouseClick only, not as CellClick with row -1.
+    ' Mono raises a header click as ColumnHeaderMouseClick only; Windows also raises CellClick with row -1.
     Private Sub DVList_ColumnHeaderMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DVList.ColumnHeaderMouseClick
-        DVList_CellClick(sender, New DataGridViewCellEventArgs(e.ColumnIndex, -1))
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then DVList_CellClick(sender, New DataGridViewCellEventArgs(e.ColumnIndex, -1))
     End Sub
 
     Public Sub DVList_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DVList.CellClick
