@@ -108,6 +108,24 @@ Public Class AccountTests
         End Using
     End Sub
 
+    ' Of two ads each pick can show either; 申请VIP then opens the status-bar ad's link, which
+    ' under Mono fails into the error log.
+    <Fact>
+    Public Sub TextAdShowsEitherOfTwoAdsAndApplyVipOpensItsLink()
+        BestReaderTests.WithMainForm(
+            Sub(f)
+                Dim ad As BestReader.ADText = StartPage(f).BookSearch1.AdText1
+                Dim shown As New HashSet(Of String)
+                For i As Integer = 1 To 30
+                    ad.getXmdate("<presult><ads><ad><content>甲</content><linkurl>http://ad.example/1</linkurl></ad><ad><content>乙</content><linkurl>http://ad.example/2</linkurl></ad></ads></presult>")
+                    shown.Add("label " & ad.Text) : shown.Add("status " & f.ToolStripStatusLabel.Text)
+                    Threading.Thread.Sleep(10)
+                Next
+                Assert.Equal({"label 乙", "label 甲", "status 乙", "status 甲"}, shown.OrderBy(Function(x) x).ToArray())
+                f.ToolStripStatusLabel5.PerformClick()
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub AdClickCountsOncePerLinkPerDayUpToTen()
         Dim s As BestReader.My.MySettings = BestReader.My.Settings

@@ -45,7 +45,7 @@ Module ADGetFlash
         If adCount > 0 Then
 
 
-            Dim randomIndex As Integer = New Random().Next(0, adCount - 1)
+            Dim randomIndex As Integer = New Random().Next(0, adCount)
             Dim num As Integer = 0
             Dim adcontent_Flash As String = ""
             Dim adtitle As String = ""

@@ -105,7 +105,7 @@ Partial Public Class ADPicture
         If adCount > 0 Then
 
 
-            Dim randomIndex As Integer = New Random().Next(0, adCount - 1)
+            Dim randomIndex As Integer = New Random().Next(0, adCount)
             Dim num As Integer = 0
             For Each node As System.Xml.XmlNode In res.ChildNodes
                 If num = randomIndex Then

@@ -117,10 +117,10 @@ Partial Public Class ADText
             If adCount > 0 Then
 
 
-                Dim randomIndex As Integer = New Random().Next(0, adCount - 1)
+                Dim randomIndex As Integer = New Random().Next(0, adCount)
                 ' A second, independent pick fills the status bar. It can land on the same ad as
                 ' the label.
-                Dim random_Status As Integer = New Random().Next(0, adCount - 1)
+                Dim random_Status As Integer = New Random().Next(0, adCount)
                 Dim num As Integer = 0
                 Dim num_Status As Integer = 0
                 For Each node As System.Xml.XmlNode In res.ChildNodes

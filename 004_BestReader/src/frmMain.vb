@@ -172,7 +172,11 @@ Public Class frmMain
         Visible = Not Visible
     End Sub
     Public Sub ToolStripStatusLabel5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripStatusLabel5.Click
-        If ToolStripStatusLabel5.Tag.ToString <> "" Then Process.Start(ToolStripStatusLabel5.Tag.ToString)
+        Try
+            If ToolStripStatusLabel5.Tag.ToString <> "" Then Process.Start(ToolStripStatusLabel5.Tag.ToString)
+        Catch ex As Exception
+            ShowStandardError(ex, "")
+        End Try
     End Sub
     Private Sub ContextMenuStrip1_ItemClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles ContextMenuStrip1.ItemClicked
         MyCollect1.getColletcList("B_TYPE='" & e.ClickedItem.Text.Replace("'", "''") & "'")
