@@ -95,6 +95,21 @@ Public Class BestReaderTests
                      End Sub)
     End Sub
 
+    ' Only document tabs close on a double click: the side panels stay for 查看 › 下载列表.
+    <Fact>
+    Public Sub DoubleClickOnASidePanelTabLeavesItForTheViewMenu()
+        WithMainForm(Sub(f)
+                         For Each panel As Control In {f.PropertiesWindow, f.MyCollect1.Parent}
+                             Dim tabs As TabControl = CType(panel.Parent.Parent, TabControl)
+                             Dim r As Rectangle = tabs.GetTabRect(tabs.TabPages.IndexOf(CType(panel.Parent, TabPage)))
+                             GetType(Control).GetMethod("OnMouseDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(tabs, {New MouseEventArgs(MouseButtons.Left, 2, r.X + 5, r.Y + 5, 0)})
+                         Next
+                         f.DownloadToolStripMenuItem.PerformClick()
+                         Assert.Contains(f.PropertiesWindow, f.DockPanel.Contents)
+                         Assert.Contains(f.MyCollect1.Parent, f.DockPanel.Contents)
+                     End Sub)
+    End Sub
+
     <Fact>
     Public Sub ShowFormTureFindsAnOpenTabByItsKeyAndBringsItToTheFront()
         WithMainForm(Sub(f)

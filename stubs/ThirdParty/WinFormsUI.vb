@@ -1,7 +1,7 @@
 ' Stand-in for the DockPanel Suite's old WeifenLuo.WinFormsUI namespace (DockPanel, DockContent,
 ' DockAreas, DockState), which is not served here. DockPanel hosts DockContent forms as tabs: the
 ' documents in a tab strip that fills the panel, side panels in a tab strip docked at its edge.
-' Nothing floats; a content closes through its own Close or a double click on its tab.
+' Nothing floats; a content closes through its own Close, a document also by a double click on its tab.
 
 Namespace WeifenLuo.WinFormsUI
 
@@ -150,7 +150,7 @@ Namespace WeifenLuo.WinFormsUI
 
         Private Sub Tabs_MouseDoubleClick(ByVal sender As Object, ByVal e As MouseEventArgs)
             Dim content As DockContent = ContentAt(CType(sender, TabControl), e.Location)
-            If content IsNot Nothing Then content.Close()
+            If content IsNot Nothing AndAlso content.DockState = DockState.Document Then content.Close()
         End Sub
     End Class
 
