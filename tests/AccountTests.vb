@@ -177,7 +177,16 @@ Public Class AccountTests
                         Dim u As New BestReader.frmUpdate
                         u.Show()
                         Assert.Equal("软件最新版本是 V2.5 ,你现在使用的版本是 " & f.ToolStripStatusLabel3.Text & " ,如果需要手动升级请点击开始下载！", u.Label5.Text)
-                        Run(u, "startDownload", saveTo)
+                        Dim answer As New Timer With {.Interval = 100}
+                        AddHandler answer.Tick, Sub()
+                                                    For Each d As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.GetType().Name = "DialogForm").ToArray()
+                                                        answer.Stop()
+                                                        d.Controls.OfType(Of ComboBox).First(Function(c) c.Text.EndsWith(".zip")).Text = saveTo
+                                                        d.Controls.OfType(Of Button).First(Function(b) b.Text = "Save").PerformClick()
+                                                    Next
+                                                End Sub
+                        answer.Start()
+                        CType(Field(u, "_btnPause"), Button).PerformClick()
                         Assert.True(BestReaderTests.WaitFor(Function() CType(Field(u, "_lblStatusMessage"), Label).Text = "下载完成!"))
                         Assert.Equal(package, File.ReadAllBytes(saveTo))
                         u.Close()

@@ -54,9 +54,8 @@ Public Class frmUpdate
         objDia.RestoreDirectory = True
         objDia.Filter = "更新文件包 (*.zip)|*.zip"
         objDia.FileName = "最爱小说阅读器升级包V" & G_Version & ".zip"
-        objDia.ShowDialog(Me)
-        mUpdateFile = objDia.FileName
-        If mUpdateFile.IndexOf("\") > 0 Then
+        If objDia.ShowDialog(Me) = DialogResult.OK Then
+            mUpdateFile = objDia.FileName
             startDownload(mUpdateFile)
         End If
         objDia.Dispose()
@@ -236,7 +235,11 @@ Public Class frmUpdate
         myProcessStartInfo.UseShellExecute = True
         If System.IO.File.Exists(strFile) Then
             myProcessStartInfo.FileName = strFile
-            Dim myProcess As System.Diagnostics.Process = System.Diagnostics.Process.Start(myProcessStartInfo)
+            Try
+                Dim myProcess As System.Diagnostics.Process = System.Diagnostics.Process.Start(myProcessStartInfo)
+            Catch ex As Exception
+                ShowStandardError(ex, "")
+            End Try
         End If
        
     End Sub
