@@ -95,6 +95,28 @@ Public Class BestReaderTests
                      End Sub)
     End Sub
 
+    ' The type menu keeps a type whose last book was deleted; choosing it shows an empty list.
+    <Fact>
+    Public Sub ShelfTypeWithItsOnlyBookDeletedShowsAnEmptyList()
+        WithMainForm(Sub(f)
+                         Dim sp As String() = BestReader.modBas.sysParams
+                         AppDB.AddNew(sp, "TBOOK", "B_ID", {"B_NAME〓三国", "B_TYPE〓电子书", "B_STATUS〓1", "B_FLAG〓0", "B_CREATE_DATE〓2020-01-02 03:04:05"})
+                         AppDB.AddNew(sp, "TBOOK", "B_ID", {"B_NAME〓水浒传", "B_TYPE〓古典", "B_STATUS〓1", "B_FLAG〓0", "B_CREATE_DATE〓2020-01-01 03:04:05"})
+                         f.MyCollect1.startRunBGSearch()
+                         Assert.True(WaitFor(Function() f.MyCollect1.DVList.RowCount = 2))
+                         f.MyCollect1.DVList.CurrentCell = f.MyCollect1.DVList.Rows(0).Cells(1)
+                         Dim yes As New System.Windows.Forms.Timer With {.Interval = 100}
+                         AddHandler yes.Tick, Sub() Application.OpenForms.Cast(Of Form).Where(Function(b) b.Text = "系统提示").ToList().ForEach(Sub(b) b.DialogResult = DialogResult.Yes)
+                         yes.Start()
+                         f.MyCollect1.DeleteToolStripMenuItem.PerformClick()
+                         yes.Dispose()
+                         Assert.True(WaitFor(Function() f.MyCollect1.mDS.Tables(0).Rows.Count = 1))
+                         Dim ebooks As ToolStripItem = f.ContextMenuStrip1.Items.Cast(Of ToolStripItem).Single(Function(i) i.Text = "电子书")
+                         GetType(ToolStrip).GetMethod("OnItemClicked", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f.ContextMenuStrip1, {New ToolStripItemClickedEventArgs(ebooks)})
+                         Assert.Equal(0, f.MyCollect1.DVList.RowCount)
+                     End Sub)
+    End Sub
+
     ' Only document tabs close on a double click: the side panels stay for 查看 › 下载列表.
     <Fact>
     Public Sub DoubleClickOnASidePanelTabLeavesItForTheViewMenu()

@@ -186,7 +186,7 @@ Public Class myCollect
                     End If
                 Next
 
-                DVList.CurrentCell = DVList.Rows(0).Cells(1)
+                If DVList.RowCount > 0 Then DVList.CurrentCell = DVList.Rows(0).Cells(1)
             End If
         End If
     End Sub
