@@ -348,6 +348,30 @@ Public Class ToolsTests
                      End Sub)
     End Sub
 
+    ' The VIP check (60 s, shortened here) fires while the entry dialog is up: its message shows
+    ' and the book closes once the dialog is gone.
+    <Fact>
+    Public Sub MoneyBookClosesForANonVipUserOnceTheOpenDialogIsGone()
+        WithMainForm(Sub(f)
+                         f.MoneyToolStripMenuItem.PerformClick()
+                         Dim m As frmMoney = f.DockPanel.Documents.OfType(Of frmMoney)().Single()
+                         m.Timer1.Interval = 200
+                         Dim told As Boolean = False
+                         OnDialog("MessageBoxForm", Sub(box)
+                                                        told = True
+                                                        box.DialogResult = DialogResult.OK
+                                                    End Sub)
+                         OnDialog("frmMoneyAdd", Sub(a)
+                                                     WaitFor(Function() told)
+                                                     WaitFor(Function() False, 1)
+                                                     a.Close()
+                                                 End Sub)
+                         m.TBNew.PerformClick()
+                         Assert.True(told)
+                         Assert.True(WaitFor(Function() m.IsDisposed, 5), "closed")
+                     End Sub)
+    End Sub
+
     <Fact>
     Public Sub DiaryWritesFindsEditsAndDeletesAnEntry()
         WithMainForm(Sub(f)

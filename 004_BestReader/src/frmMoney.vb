@@ -518,16 +518,21 @@ Public Class frmMoney
     End Function
 
     ''' <summary>
-    ''' The timer fires once, 60000 ms after the form opens, then disables itself. Non-VIP users get
-    ''' a message and the form closes.
+    ''' The timer fires 60000 ms after the form opens. Non-VIP users get a message and the form
+    ''' closes; while a modal dialog is up Close is ignored, so the timer tries again every second
+    ''' until the form has closed. A VIP user's timer stops at the first tick.
     ''' </summary>
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         '节省资源
         Timer1.Enabled = False
         If G_VIP = False Then
-            MsgBox("抱歉，本项功能只允许VIP用户使用，请申请加入VIP！", MsgBoxStyle.Information, "系统提示")
-            G_Main.ToolStripStatusLabel5_Click(Nothing, Nothing)
+            If Timer1.Interval <> 1000 Then
+                MsgBox("抱歉，本项功能只允许VIP用户使用，请申请加入VIP！", MsgBoxStyle.Information, "系统提示")
+                G_Main.ToolStripStatusLabel5_Click(Nothing, Nothing)
+                Timer1.Interval = 1000
+            End If
             Me.Close()
+            Timer1.Enabled = Not IsDisposed
         End If
     End Sub
 
