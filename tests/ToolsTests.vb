@@ -11,26 +11,12 @@ Imports Xunit
 ' form's thread, as a user would.
 Public Class ToolsTests
 
-    ' The form thread's queue: BackgroundWorker completions are posted here and a Send from
-    ' another thread (the Downloader's events) waits until the form's thread has run it.
+    ' The form thread's queue: BackgroundWorker completions and the Downloader's events are posted here.
     Private Class QueueContext
         Inherits SynchronizationContext
         Public ReadOnly Pending As New System.Collections.Concurrent.ConcurrentQueue(Of Action)
-        Public ReadOnly Owner As Thread = Thread.CurrentThread
         Public Overrides Sub Post(ByVal d As SendOrPostCallback, ByVal state As Object)
             Pending.Enqueue(Sub() d(state))
-        End Sub
-        Public Overrides Sub Send(ByVal d As SendOrPostCallback, ByVal state As Object)
-            If Thread.CurrentThread Is Owner Then d(state) : Return
-            Dim done As New ManualResetEvent(False)
-            Pending.Enqueue(Sub()
-                                Try
-                                    d(state)
-                                Finally
-                                    done.Set()
-                                End Try
-                            End Sub)
-            done.WaitOne()
         End Sub
         Public Sub Drain()
             Dim work As Action = Nothing

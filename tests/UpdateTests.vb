@@ -80,16 +80,16 @@ Public Class UpdateTests
         target.GetType().GetMethod(name, Flags).Invoke(target, args)
     End Sub
 
-    ' Mono's WindowsFormsSynchronizationContext sends to the thread of the first control made in the
-    ' process (an earlier test's thread here); the form thread gets a context that sends to its form.
+    ' Mono's WindowsFormsSynchronizationContext posts to the thread of the first control made in the
+    ' process (an earlier test's thread here); the form thread gets a context that posts to its form.
     Private Class FormContext
         Inherits SynchronizationContext
         Private ReadOnly form As Form
         Public Sub New(ByVal form As Form)
             Me.form = form
         End Sub
-        Public Overrides Sub Send(ByVal d As SendOrPostCallback, ByVal state As Object)
-            form.Invoke(d, state)
+        Public Overrides Sub Post(ByVal d As SendOrPostCallback, ByVal state As Object)
+            form.BeginInvoke(d, state)
         End Sub
     End Class
 

@@ -1,7 +1,7 @@
 ' Stands in for the third-party Downloader.Core component (Downloader.Core.Downloader), which is not
 ' available. Only the members that AutoUpdate's frmMain and BestReader's frmUpdate, Download,
 ' MusciDownload and frmSwf use: it downloads FileURL to DownloadPath over HTTP on a background
-' thread and raises its events on the thread that called TryDownload.
+' thread and posts its events to the thread that called TryDownload.
 Imports System.ComponentModel
 Imports System.IO
 Imports System.Net
@@ -25,6 +25,7 @@ Namespace Global.Downloader.Core
 
         Private _running As Boolean
         Private _abort As Boolean
+        Private _progressPending As Boolean
         Private _context As SynchronizationContext
 
         Public ReadOnly Property IsRunning As Boolean
@@ -65,7 +66,20 @@ Namespace Global.Downloader.Core
                     Do While count > 0 AndAlso Not _abort
                         output.Write(buffer, 0, count)
                         read += count
-                        Raise(Sub() RaiseEvent DownloadProgressChanged(Me, New DownloadProgressEventArgs(read, total, "Downloading " & FileURL)))
+                        ' At most one progress event waits on the caller's thread (a handler that calls DoEvents
+                        ' would run the queued ones inside each other); reads made meanwhile go in the next one,
+                        ' and the last read is always told.
+                        If Not _progressPending OrElse read = total Then
+                            _progressPending = True
+                            Dim progress As New DownloadProgressEventArgs(read, total, "Downloading " & FileURL)
+                            Raise(Sub()
+                                      Try
+                                          RaiseEvent DownloadProgressChanged(Me, progress)
+                                      Finally
+                                          _progressPending = False
+                                      End Try
+                                  End Sub)
+                        End If
                         count = input.Read(buffer, 0, buffer.Length)
                     Loop
                     ok = Not _abort
@@ -78,14 +92,21 @@ Namespace Global.Downloader.Core
             Raise(Sub() RaiseEvent DownloadCompleted(Me, New DownloadCompleteEventArgs(ok, aborted)))
         End Sub
 
-        ' Runs the handlers on the caller's thread, or on this worker when the caller had no
+        ' Posts the handlers to the caller's thread without waiting for them (its message loop may be
+        ' gone, e.g. after Application.Exit), or runs them on this worker when the caller had no
         ' synchronization context. A handler that fails (e.g. its form is gone) ends nothing but itself.
         Private Sub Raise(ByVal handler As Action)
+            Dim guarded As SendOrPostCallback = Sub(state)
+                                                    Try
+                                                        handler()
+                                                    Catch
+                                                    End Try
+                                                End Sub
             Try
                 If _context Is Nothing Then
-                    handler()
+                    guarded(Nothing)
                 Else
-                    _context.Send(Sub(state) handler(), Nothing)
+                    _context.Post(guarded, Nothing)
                 End If
             Catch
             End Try
