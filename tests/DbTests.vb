@@ -173,6 +173,18 @@ Public Class DbTests
     End Sub
 
     <Fact>
+    Public Sub DalBasePagedCallsReturnThePage()
+        For Each name As String In {"a", "b", "c", "d", "e"} : Book(name) : Next
+        Dim dal As New DalBase("TBOOK", sp)
+        Dim names As Func(Of DataSet, IEnumerable(Of String)) = Function(ds) ds.Tables(0).Rows.Cast(Of DataRow).Select(Function(r) r("B_NAME").ToString)
+        Assert.Equal({"c", "d"}, names(dal.GetList(sp, 2, 2)))
+        Assert.Equal({"c", "d"}, names(dal.Query(sp, "B_STATUS = '0'", 2, 2)))
+        Dim cc As New ConditionCollection
+        cc.Add(Cond("B_NAME", "b", CompareOp.GreaterThanEqual))
+        Assert.Equal({"c", "b"}, names(dal.Search(sp, "B_NAME", "B_NAME DESC", cc, 2, 2)))
+    End Sub
+
+    <Fact>
     Public Sub ListAndComboFillFromATableAndSelectTheValue()
         Dim a As String = Book("a")
         Dim b As String = Book("b")

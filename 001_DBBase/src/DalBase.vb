@@ -519,7 +519,7 @@ Public Class DalBase
                 strSql = strSql & " WHERE " & m_HSsystemField & " in (" & GetHSsystem(sysParams) & ")"
             End If
         End If
-        Dim dsData As DataSet = AppDB.getDataSet(sysParams, strSql, m_tableName, CStr(pageSize), CStr(pageNo), "")
+        Dim dsData As DataSet = DbUtil.GetDataSetPageNo(sysParams, strSql, m_tableName, pageSize, pageNo)
         Return dsData
     End Function
 
@@ -539,7 +539,7 @@ Public Class DalBase
                 strSql = strSql & " WHERE " & m_HSsystemField & " in (" & GetHSsystem(sysParams) & ")"
             End If
         End If
-        Dim dsData As DataSet = AppDB.getDataSet(sysParams, strSql, m_tableName, CStr(pageSize), CStr(pageNo), "")
+        Dim dsData As DataSet = DbUtil.GetDataSetPageNo(sysParams, strSql, m_tableName, pageSize, pageNo)
         Return dsData
     End Function
 
@@ -559,7 +559,7 @@ Public Class DalBase
             ByVal pageSize As Integer, ByVal pageNo As Integer) As DataSet
         Dim strSql As String = m_sqlSelect.Trim & " WHERE " & sqlWhere
 
-        Dim dsData As DataSet = AppDB.getDataSet(sysParams, strSql, m_tableName, CStr(pageSize), CStr(pageNo), "")
+        Dim dsData As DataSet = DbUtil.GetDataSetPageNo(sysParams, strSql, m_tableName, pageSize, pageNo)
 
         Return dsData
     End Function
@@ -633,7 +633,7 @@ Public Class DalBase
     End Function
     Public Overridable Function Search(ByVal sysParams() As String, _
             ByVal conCol As ConditionCollection, ByVal pageSize As Integer, ByVal pageNo As Integer) As DataSet
-        Dim strSqlWhere As String = ""
+        Dim strSqlWhere As String = BuildSql.BuildSqlByConditionCollection(sysParams, conCol)
         Dim ds As DataSet = Query(sysParams, strSqlWhere, pageSize, pageNo)
 
         Return ds
@@ -663,21 +663,21 @@ Public Class DalBase
     Public Overridable Function Search(ByVal sysParams() As String, ByVal colNames As String, _
          ByVal conCol As ConditionCollection, ByVal pageSize As Integer, ByVal pageNo As Integer) _
          As DataSet
-        Dim strSqlWhere As String = ""
+        Dim strSqlWhere As String = BuildSql.BuildSqlByConditionCollection(sysParams, conCol)
         Dim strSql As String
         strSql = m_sqlSelect.Trim.Replace("*", " " & colNames & " ") & " WHERE " & strSqlWhere
-        Dim ds As DataSet = AppDB.getDataSet(sysParams, strSql, m_tableName, CStr(pageSize), CStr(pageNo), "")
+        Dim ds As DataSet = DbUtil.GetDataSetPageNo(sysParams, strSql, m_tableName, pageSize, pageNo)
 
         Return ds
 
     End Function
     Public Overridable Function Search(ByVal sysParams() As String, ByVal colNames As String, _
            ByVal ordercolNames As String, ByVal conCol As ConditionCollection, ByVal pageSize As Integer, ByVal pageNo As Integer) As DataSet
-        Dim strSqlWhere As String = ""
+        Dim strSqlWhere As String = BuildSql.BuildSqlByConditionCollection(sysParams, conCol)
         Dim strSql As String
         strSql = m_sqlSelect.Trim.Replace("*", " " & colNames & " ") & " WHERE " & strSqlWhere & " ORDER BY " & ordercolNames
 
-        Dim ds As DataSet = AppDB.getDataSet(sysParams, strSql, m_tableName, CStr(pageSize), CStr(pageNo), "")
+        Dim ds As DataSet = DbUtil.GetDataSetPageNo(sysParams, strSql, m_tableName, pageSize, pageNo)
 
         Return ds
     End Function
