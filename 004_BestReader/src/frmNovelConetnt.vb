@@ -225,7 +225,7 @@ Public Class frmNovelConetnt
 
     ' Mono raises a header click as ColumnHeaderMouseClick only; Windows also raises CellClick with row -1.
     Private Sub DVList_ColumnHeaderMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DVList.ColumnHeaderMouseClick
-        If Type.GetType("Mono.Runtime") IsNot Nothing Then DVList_CellClick(sender, New DataGridViewCellEventArgs(e.ColumnIndex, -1))
+        If System.Type.GetType("Mono.Runtime") IsNot Nothing Then DVList_CellClick(sender, New DataGridViewCellEventArgs(e.ColumnIndex, -1))
     End Sub
 
     Public Sub DVList_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DVList.CellClick
