@@ -136,6 +136,67 @@ Public Class NovelSiteTests
         End Using
     End Sub
 
+    ' 按作者搜索 asks the author form of the sites whose search takes one (niubb, shulou) and only those.
+    <Fact>
+    Public Sub AuthorSearchAsksTheSitesAuthorFormAndListsTheirBooks()
+        Using sites As New WebSites()
+            Dim k As String = getURLEncode("天蚕土豆")
+            sites.Add("http://www.niubb.net/modules/article/search.php?searchtype=author&searchkey=" & k, "<html>搜索结果 —— 天蚕土豆<table>" & vbCrLf &
+                "<tr>    <td class=""odd""><a href=""http://www.niubb.net/shukuinfo/1/123.htm"">斗破苍穹</a></td><td>第二章 承</td><td>天蚕土豆</td><td>少年萧炎</td><td>09-05-01</td><td>连载</td>  </tr></table></html>")
+            sites.Add("http://www.shulou.com/modules/article/search.php?searchtype=author&searchkey=" & k, "<html>搜索结果<table>" & vbCrLf &
+                "<tr><td class=""odd""><a href=""/info/266.htm"">武动乾坤</a></td><td>第一章</td><td>天蚕土豆</td><td>林动</td><td>09-05-01</td><td>连载</td>  </tr></table></html>")
+            BestReaderTests.WithMainForm(
+                Sub(f)
+                    Dim start As frmStartNew = f.DockPanel.Contents.OfType(Of frmStartNew)().First()
+                    start.BookSearch1.TextBoxKey.Text = "天蚕土豆"
+                    start.BookSearch1.RadioButton4.Checked = True
+                    start.BookSearch1.Button1_Click(Nothing, Nothing)
+                    Dim s As frmNovelSearch = f.DockPanel.Documents.OfType(Of frmNovelSearch)().Single()
+                    Assert.True(WaitFor(Function() s.NoteList1.innerPanel.Controls.Count = 2), sites.Log)
+                    Assert.Equal({"斗破苍穹", "武动乾坤"}, s.NoteList1.innerPanel.Controls.OfType(Of DataList)().Select(Function(d) d.LinkLabel1.Text.Split("[")(0).Trim).OrderBy(Function(t) t).ToArray())
+                    Assert.DoesNotContain("s.php?k=", sites.Log)
+                    Assert.DoesNotContain("search.asp", sites.Log)
+                End Sub)
+        End Using
+    End Sub
+
+    ' With no site answering, the tab's label still ends the search with the count.
+    <Fact>
+    Public Sub SearchNoSiteAnswersEndsWithItsCount()
+        Using sites As New WebSites()
+            BestReaderTests.WithMainForm(
+                Sub(f)
+                    Dim start As frmStartNew = f.DockPanel.Contents.OfType(Of frmStartNew)().First()
+                    start.BookSearch1.TextBoxKey.Text = KW
+                    start.BookSearch1.Button1_Click(Nothing, Nothing)
+                    Dim s As frmNovelSearch = f.DockPanel.Documents.OfType(Of frmNovelSearch)().Single()
+                    Assert.True(WaitFor(Function() s.Label1.Text = "搜索：" & KW & "   共找到 0 条结果"), s.Label1.Text)
+                End Sub)
+        End Using
+    End Sub
+
+    ' A result whose chapter list can't be fetched says so (系统提示 "抱歉…") and closes its tab.
+    <Fact>
+    Public Sub AResultWhoseListCannotBeFetchedSaysSorryAndClosesItsTab()
+        Using sites As New WebSites()
+            BestReaderTests.WithMainForm(
+                Sub(f)
+                    Dim results As New NoteList
+                    results.addNew("天行  [ 张三 | 网络原创 玄幻 | 最新章节 >>> 第三章 退婚|2009-1-4 ]◆/book/12/List.htm◆连载▓", "啃书网", "http://www.bookge.com")
+                    Dim said As Boolean = False
+                    Dim answer As New Timer With {.Interval = 100, .Enabled = True}
+                    AddHandler answer.Tick, Sub()
+                                                For Each box As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                                                    If box.Text = "系统提示" Then box.Close() : said = True
+                                                Next
+                                            End Sub
+                    GetType(DataList).GetMethod("LinkLabel1_LinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(results.innerPanel.Controls(0), {Nothing, Nothing})
+                    Assert.True(WaitFor(Function() said AndAlso Not f.DockPanel.Documents.OfType(Of frmNovelConetnt)().Any()), sites.Log)
+                    answer.Dispose()
+                End Sub)
+        End Using
+    End Sub
+
     ' The shelf's check counts only the chapters after the newest stored one; a book whose newest
     ' chapter is not on its site's list counts none.
     <Fact>

@@ -301,6 +301,7 @@ Public Class BookSearch
       setSearchHistory(mTextBoxKey)
       Dim da As New frmNovelSearch
       da.KeyWord = mTextBoxKey
+      If RadioButton4.Checked Then da.mSearchType = "author"
       da.TabText = "搜索：" & mTextBoxKey
       da.Text = da.TabText
       da.Tag = da.TabText

@@ -5,6 +5,8 @@
 Public Class frmNovelSearch
     Private _KeyWord As String = ""
     Public mCount As Integer = 0
+    ' 搜索方式：articlename 按小说名，author 按作者（只问能按作者搜索的站点）
+    Public mSearchType As String = "articlename"
     Dim mBookGet As New BookGet
 
     Public Property KeyWord() As String
@@ -33,19 +35,24 @@ Public Class frmNovelSearch
         Try
             Label1.Text = "搜索：" & _KeyWord & "   正在搜索..."
             Search_Niubb1.TextKey = _KeyWord
-            Search_Niubb1.URL = "http://www.niubb.net/modules/article/search.php?searchtype=articlename&searchkey=" & getURLEncode(_KeyWord)
+            Search_Niubb1.URL = "http://www.niubb.net/modules/article/search.php?searchtype=" & mSearchType & "&searchkey=" & getURLEncode(_KeyWord)
             Search_Niubb1.mfrmNovelSearch = Me
             Search_Niubb1.getNovelList()
+
+            shulouSearch1.TextKey = _KeyWord
+            shulouSearch1.URL = "http://www.shulou.com/modules/article/search.php?searchtype=" & mSearchType & "&searchkey=" & getURLEncode(_KeyWord)
+            shulouSearch1.mfrmNovelSearch = Me
+            shulouSearch1.getNovelList()
+            If mSearchType = "author" Then
+                DouBan1.PictureBox2.Visible = False
+                QQsoso1.PictureBox2.Visible = False
+                Exit Sub
+            End If
 
             SinaSearch1.TextKey = _KeyWord
             SinaSearch1.URL = "http://vip.book.sina.com.cn/s.php?k=" & getURLEncode(_KeyWord)
             SinaSearch1.mfrmNovelSearch = Me
             SinaSearch1.getNovelList()
-
-            shulouSearch1.TextKey = _KeyWord
-            shulouSearch1.URL = "http://www.shulou.com/modules/article/search.php?searchtype=articlename&searchkey=" & getURLEncode(_KeyWord)
-            shulouSearch1.mfrmNovelSearch = Me
-            shulouSearch1.getNovelList()
 
             mBookGet.mUrl = "http://www.bookge.com/search.asp?key=" & getURLEncode(_KeyWord)
             mBookGet.mfrmNovelSearch = Me
