@@ -109,6 +109,7 @@ Public Class NovelSiteTests
                 Sub(f)
                     Dim results As New NoteList
                     results.addNew("天行  [ 张三 | 网络原创 玄幻 | 最新章节 >>> 第三章 退婚|2009-1-4 ]◆/book/12/List.htm◆连载▓", "啃书网", "http://www.bookge.com")
+                    results.addNew("天行  [ 张三 | 网络原创 玄幻 | 最新章节 >>> 第三章 退婚|2009-1-4 ]◆files/article/html/1/123◆连载▓", "牛bb小说阅读网", "http://www.niubb.net/")
                     ' In the chooser the user picks the first chapter ("当前及以后") and presses 确定.
                     Dim chooser As New Timer With {.Interval = 100, .Enabled = True}
                     AddHandler chooser.Tick, Sub()
@@ -124,12 +125,14 @@ Public Class NovelSiteTests
                     chooser.Dispose()
                     Assert.Equal("天行 完成", nc.TabText)
                     Assert.Equal(Titles(2) & "的正文", nc.DVList.Rows(2).Cells("content").Value.ToString.Trim)
-                    Dim b As DataRow = Rows("SELECT B_ID, B_NAME, B_LINK, B_STATUS FROM TBOOK")(0)
-                    Assert.Equal({"天行", Book, "0"}, {b("B_NAME"), b("B_LINK"), b("B_STATUS").ToString})
-                    Dim stored = (From r As DataRow In Rows("SELECT BC_TITLE, BC_CONTENT, BC_LINK FROM TBOOK_CONTENT WHERE BC_BOOK='" & b("B_ID").ToString & "' ORDER BY BC_SORT")
-                                  Select r("BC_TITLE").ToString & "|" & r("BC_CONTENT").ToString.Trim & "|" & r("BC_LINK").ToString).ToArray()
-                    Assert.Equal({Titles(0) & "|" & Titles(0) & "的正文|http://www.bookge.com/book/12/345.htm", Titles(1) & "|" & Titles(1) & "的正文|http://www.bookge.com/book/12/346.htm",
-                                  Titles(2) & "|" & Titles(2) & "的正文|http://www.bookge.com/book/12/347.htm"}, stored)
+                    ' The book keeps the other result's link as its other source.
+                    Dim b As DataRow = Rows("SELECT B_ID, B_NAME, B_LINK, B_STATUS, B_REMARK FROM TBOOK")(0)
+                    Assert.Equal({"天行", Book, "0", "http://www.niubb.net/files/article/html/1/123"}, {b("B_NAME"), b("B_LINK"), b("B_STATUS").ToString, b("B_REMARK")})
+                    Dim stored = (From r As DataRow In Rows("SELECT BC_TITLE, BC_CONTENT, BC_LINK, BC_SIZE, BC_DATE FROM TBOOK_CONTENT WHERE BC_BOOK='" & b("B_ID").ToString & "' ORDER BY BC_SORT")
+                                  Select r("BC_TITLE").ToString & "|" & r("BC_CONTENT").ToString.Trim & "|" & r("BC_LINK").ToString & "|" & r("BC_SIZE").ToString & "|" & r("BC_DATE").ToString.Trim).ToArray()
+                    Dim size As String = nc.DVList.Rows(0).Cells("content").Value.ToString.Length.ToString
+                    Assert.Equal({Titles(0) & "|" & Titles(0) & "的正文|http://www.bookge.com/book/12/345.htm|" & size & "|2009-1-2", Titles(1) & "|" & Titles(1) & "的正文|http://www.bookge.com/book/12/346.htm|" & size & "|2009-1-3",
+                                  Titles(2) & "|" & Titles(2) & "的正文|http://www.bookge.com/book/12/347.htm|" & size & "|2009-1-4"}, stored)
                     ' The new book shows in the recent list (B_STATUS 0).
                     Assert.True(WaitFor(Function() f.MyCollect2.DVList.RowCount = 1))
                 End Sub)

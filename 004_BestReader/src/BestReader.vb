@@ -161,12 +161,12 @@ Public Class ChapDownload
                     maValue(0, icolCount) = "BC_BOOK〓" + _BOOK_ID
                     maValue(1, icolCount) = "BC_TITLE〓" + _DVList.Rows(mRows).Cells(1).Value.ToString()
                     maValue(2, icolCount) = "BC_TYPE〓"
-                    maValue(3, icolCount) = "BC_SIZE〓" + _DVList.Rows(mRows).Cells(4).Value.ToString()
+                    maValue(3, icolCount) = "BC_SIZE〓" + _DVList.Rows(mRows).Cells(2).Value.ToString()
                     maValue(4, icolCount) = "BC_CONTENT〓" + mBookContent
                     maValue(5, icolCount) = "BC_LINK〓" + _DVList.Rows(mRows).Cells(7).Value.ToString()
                     maValue(6, icolCount) = "BC_WEB〓" + _URL
                     maValue(7, icolCount) = "BC_SCROE〓0"
-                    maValue(8, icolCount) = "BC_DATE〓" + _DVList.Rows(mRows).Cells(3).Value.ToString()
+                    maValue(8, icolCount) = "BC_DATE〓" + _DVList.Rows(mRows).Cells(4).Value.ToString()
                     maValue(9, icolCount) = "BC_BOLD〓1"
                     maValue(10, icolCount) = "BC_FLAG〓0"
                     maValue(11, icolCount) = "BC_STATUS〓0"

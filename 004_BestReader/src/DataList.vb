@@ -27,6 +27,10 @@ Public Class DataList
                 myNew.DoWith = ""
                 myNew.NewChap = ""
                 myNew.NewTime = ""
+                ' 同名的其他搜索结果是这本书的其他来源，图片章节转换为文字时用
+                For Each d As DataList In PanelForm.innerPanel.Controls
+                    If d IsNot Me And d.LinkLabel1.Text.Split("[")(0).Trim = strTitle Then myNew.SameLink &= IIf(myNew.SameLink = "", "", "▓") & d.LinkLabel1.Tag.ToString
+                Next
                 myNew.Type = ""
                 myNew.BigType = ""
                 myNew.Show(G_Main.DockPanel)

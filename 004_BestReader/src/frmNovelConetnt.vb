@@ -73,7 +73,7 @@ Public Class frmNovelConetnt
                 End If
                 ' The book record is created first, so its generated B_ID exists before the
                 ' chapter rows and ChapDownload use it.
-                _BOOK_ID = Database.DataDowith_TBOOK(sysParams, "", _Title, _Author, _BigType, _Type, _NewTime, "", _NewChap, "", "", _URL, "0", "0", "0", sysParams(1), Now.ToString, "").Tables(0).Rows(0).Item("B_ID").ToString
+                _BOOK_ID = Database.DataDowith_TBOOK(sysParams, "", _Title, _Author, _BigType, _Type, _NewTime, "", _NewChap, _SameLink, "", _URL, "0", "0", "0", sysParams(1), Now.ToString, "").Tables(0).Rows(0).Item("B_ID").ToString
 
                 G_Main.MyCollect2.startRunBGSearch()
                 mulAdd_TBOOK_CONTENT(sysParams, fChap, _BOOK_ID, _Type, _URL)
