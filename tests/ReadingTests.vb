@@ -257,11 +257,12 @@ Public Class ReadingTests
                      End Sub)
     End Sub
 
-    ' A local TXT on the shelf opens in 体验阅读 at its saved page; the page reached is saved back.
+    ' A local TXT on the shelf (its path keeps its capitals) opens in 体验阅读 at its saved page; the
+    ' page reached is saved back.
     <Fact>
     Public Sub LocalTxtOpensInTheReaderAndKeepsThePage()
         WithMainForm(Sub(f, dir)
-                         Dim txt As String = Path.Combine(dir, "本地书.txt")
+                         Dim txt As String = Path.Combine(Directory.CreateDirectory(Path.Combine(dir, "Download")).FullName, "本地书.txt")
                          File.WriteAllText(txt, "本地书的正文。" & vbCrLf & StrDup(3000, "字"), System.Text.Encoding.Default)
                          Dim id As String = AppDB.AddNew(BestReader.modBas.sysParams, "TBOOK", "B_ID", {"B_NAME〓本地书", "B_TYPE〓电子书", "B_LINK〓" & txt, "B_STATUS〓1", "B_FLAG〓0", "B_DOWITH〓2", "B_REMARK〓", "B_BIGTYPE〓txt", "B_CREATE_DATE〓2020-01-02 03:04:05"}).Tables(0).Rows(0)("B_ID").ToString
                          f.MyCollect1.startRunBGSearch()

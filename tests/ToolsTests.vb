@@ -200,6 +200,8 @@ Public Class ToolsTests
                              Assert.Equal("第二章 黄巾起义" & vbLf & "张角" & vbLf, preview)
                              Dim book As frmNovelConetnt = f.DockPanel.Documents.OfType(Of frmNovelConetnt)().Single()
                              Assert.Equal("三国", book.TabText)
+                             Assert.True(WaitFor(Function() book.DVList.Columns(1).HeaderText.Contains("共")), "chapters listed")
+                             Assert.Equal("章节列表 共 3 章", book.DVList.Columns(1).HeaderText)
                              Assert.Equal(3, book.DVList.RowCount)
                              Dim ds As DataSet = AppDB.getDataSet(modBas.sysParams, "SELECT B_ID, B_NAME, B_BIGTYPE, B_LINK FROM TBOOK")
                              Assert.Equal("opentxt", ds.Tables(0).Rows(0)("B_BIGTYPE"))

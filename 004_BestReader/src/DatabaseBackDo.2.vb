@@ -127,7 +127,7 @@ Public Class DatabaseBackDo
                             Dim tRow As DataRow
                             If Not myResultset Is Nothing Then
                                 If myResultset.Tables(0).Rows.Count > 0 Then
-                                    mfrm.DVList.CurrentCell = mfrm.DVList.Rows(mfrm.DVList.RowCount - 1).Cells(1)
+                                    If mfrm.DVList.RowCount > 0 Then mfrm.DVList.CurrentCell = mfrm.DVList.Rows(mfrm.DVList.RowCount - 1).Cells(1)
                                     Dim boldfont As New System.Drawing.Font(mfrm.DVList.DefaultCellStyle.Font, System.Drawing.FontStyle.Bold)
                                     For Each tRow In myResultset.Tables(0).Rows
                                         If tRow("BC_CONTENT").ToString = "" Then

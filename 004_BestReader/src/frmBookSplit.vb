@@ -81,7 +81,6 @@ Public Class frmBookSplit
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Dim style As Font = New Font(DVList.DefaultCellStyle.Font, FontStyle.Bold)
         Dim dsid As System.Data.DataSet
         Dim mfrmNovelConetnt As frmNovelConetnt
         mfrmNovelConetnt = New frmNovelConetnt()
@@ -139,10 +138,6 @@ Public Class frmBookSplit
                             tArr(13, i) = "BC_CREATE_DATE〓" & Format(Now, "yyyy-MM-dd hh:mm:ss")
                             tArr(14, i) = "BC_UPDATE_DATE〓" & Format(Now, "yyyy-MM-dd hh:mm:ss")
                             tArr(15, i) = "BC_USER〓" & sysParams(1)
-
-                            mfrmNovelConetnt.DVList.Rows.Add(mfrmNovelConetnt.ImageListFlag.Images(2), DVList.Rows(r).Cells(1).Value.ToString().Trim(), "", "0", Now.ToString(), "1", Format(Now, "yyyyMMddHHmmss") & Format(i, "000000"), "", "0", DVList.Rows(r).Cells(2).Value.ToString().Trim(), "0", "")
-                            ' New rows are shown in bold, which matches BC_BOLD〓1.
-                            mfrmNovelConetnt.DVList.Rows(mfrmNovelConetnt.DVList.RowCount - 1).DefaultCellStyle.Font = style
 
                             i = i + 1
                         End If

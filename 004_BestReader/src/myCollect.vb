@@ -122,9 +122,11 @@ Public Class myCollect
                 iRows = 0
 
                 For Each ro As DataRow In ds.Tables(0).Select(strQuery)
-                    ' Links are lowercased and two hosts are rewritten; the book is opened and
-                    ' checked for updates with this link. The stored B_LINK is unchanged.
-                    Dim strLink As String = ro("B_LINK").ToString.ToLower.Replace("pashu8.com", "pashu.org")
+                    ' Web links are lowercased (a file path keeps its case), two hosts are rewritten;
+                    ' the book is opened and checked for updates with this link. B_LINK is unchanged.
+                    Dim strLink As String = ro("B_LINK").ToString
+                    If strLink.ToLower.IndexOf("http://") > -1 Then strLink = strLink.ToLower
+                    strLink = strLink.Replace("pashu8.com", "pashu.org")
                     strLink = strLink.Replace("zuilu.com", "bingdi.com")
                     ' Status "0" rows get icon 1 with an action that moves them into the formal
                     ' collection. Other rows get icon 0, which moves them to the top.
