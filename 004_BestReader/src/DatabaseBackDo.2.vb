@@ -42,6 +42,8 @@ Public Class DatabaseBackDo
                 Case "getRemoteUser", "getRemoteUserInfo", "addFenShu", "getRemoteXiaoshuo", "ShouGong_addFenShu", "OnlineDesk", "updateOnLineDesk", "ShouGong_KouFenShu", "getZuiBang"
                     e.Result = DBBase.AppDB.getDataSet(sysParamsRe, mSql)
                 Case "frmNovelConetnt_getChap", "frmNovelConetnt_getChapText", "frmNovelConetnt_getChapTextValue", "Niubb", "SinaSearch", "shulou" '从网上 抓取字数 建立章节列表
+                    ' A page that can't be fetched is logged below and reads as empty, which the callers answer.
+                    e.Result = ""
                     If mUrl.IndexOf("douban") > -1 Then
                         e.Result = GetSourceUtf8(mUrl)
                     ElseIf mUrl.IndexOf("shulou") > -1 Then
@@ -50,6 +52,7 @@ Public Class DatabaseBackDo
                         e.Result = GetSourceHtml(mUrl)
                     End If
                 Case "shulou1"
+                    e.Result = ""
                     e.Result = GetSourceHtml(mUrl)
                 Case "getADText", "getADPicture", "getADFlash"
                     e.Result = GetSourceUtf8(mUrl)

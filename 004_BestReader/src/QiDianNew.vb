@@ -27,7 +27,9 @@ Public Class QiDianNew
     Private Sub bwAsyncSearch_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
         Try
             Dim worker As System.ComponentModel.BackgroundWorker = TryCast(sender, System.ComponentModel.BackgroundWorker)
-            ' A page that can't be fetched comes back empty; the chain then skips that list.
+            ' On failure the exception is caught here and e.Result stays Nothing.
+            ' e.Result.ToString in the completed handler then throws into its outer Catch, which
+            ' ends the chain without advancing mIPage.
             e.Result = GetSourceHtml(mSearchUrl)
         Catch ex As Exception
             ShowStandardError(ex, "bwAsyncSearch_DoWork frmmain")
@@ -244,7 +246,9 @@ Public Class QiDianNew
                             ' Indexes 9 to 19 switch to genre channels.
                             mIPage = mIPage + 1
 
-                            ' After index 19 the chain ends, whether the last page came back or not.
+                            ' After index 19 no case matches, so mSearchUrl keeps the last genre
+                            ' URL. That result then reaches Case Else above, which exits and ends
+                            ' the chain.
                             Select Case mIPage - 1
                                 Case 0, 1, 2, 3, 4, 5, 6, 7, 8
                                     mSearchUrl = "http://www.qidian.com/Book/BookStore.aspx?ChannelId=-1&SubCategoryId=-1&PageIndex=1&OrderId=" & mIPage.ToString & "&P=All"
@@ -270,8 +274,7 @@ Public Class QiDianNew
                                     mSearchUrl = "http://all.qidian.com/book/bookStore.aspx?ChannelId=9&SubCategoryId=-1&Tag=all&Size=-1&Action=-1&OrderId=6&P=all&PageIndex=1&update=-1"
                                 Case 19 '灵异
                                     mSearchUrl = "http://all.qidian.com/book/bookStore.aspx?ChannelId=10&SubCategoryId=-1&Tag=all&Size=-1&Action=-1&OrderId=6&P=all&PageIndex=1&update=-1"
-                                Case Else
-                                    Exit Sub
+
                             End Select
 
                             mType = ""

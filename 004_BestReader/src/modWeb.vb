@@ -2,22 +2,16 @@ Imports System.Net
 Module modWeb
     ''' <summary>
     ''' Fetches a page and returns its text decoded in the charset its site sent (Content-Type), else
-    ''' with the given encoding; a page that can't be fetched is logged and read as empty, which the
-    ''' callers answer. (Callers pass Encoding.Default, the system's ANSI code page: GBK on a Chinese
-    ''' Windows, but UTF-8 under Mono.)
+    ''' with the given encoding; errors go to the caller. (Callers pass Encoding.Default, the system's
+    ''' ANSI code page: GBK on a Chinese Windows, but UTF-8 under Mono.)
     ''' </summary>
     Public Function GetPage(ByVal url As String, ByVal enc As System.Text.Encoding) As String
-        Try
-            Using client As New WebClient
-                Dim data As Byte() = client.DownloadData(url)
-                Dim charset As String = System.Text.RegularExpressions.Regex.Match(client.ResponseHeaders("Content-Type") & "", "charset=([\w-]+)").Groups(1).Value
-                If charset <> "" Then enc = System.Text.Encoding.GetEncoding(charset)
-                Return enc.GetString(data)
-            End Using
-        Catch ex As Exception
-            ShowStandardError(ex, "GetPage " & url)
-            Return ""
-        End Try
+        Using client As New WebClient
+            Dim data As Byte() = client.DownloadData(url)
+            Dim charset As String = System.Text.RegularExpressions.Regex.Match(client.ResponseHeaders("Content-Type") & "", "charset=([\w-]+)").Groups(1).Value
+            If charset <> "" Then enc = System.Text.Encoding.GetEncoding(charset)
+            Return enc.GetString(data)
+        End Using
     End Function
     ''' <summary>
     ''' Chinese sites' pages in GB2312/GBK.
