@@ -44,7 +44,7 @@ Namespace My
         'Mono's settings provider writes a setting that holds its default, or was not read in this session, as an empty value: read each one and write a default as its own text.
         Private Sub MySettings_SettingsSaving(ByVal sender As Object, ByVal e As Global.System.ComponentModel.CancelEventArgs) Handles Me.SettingsSaving
             For Each value As Global.System.Configuration.SettingsPropertyValue In Me.PropertyValues
-                Dim current As Object = value.PropertyValue
+                Dim current As Object = value.PropertyValue 'reading it loads the value and sets UsingDefaultValue
                 If value.UsingDefaultValue Then value.SerializedValue = value.Property.DefaultValue
             Next
         End Sub
