@@ -355,7 +355,7 @@ Public Class ReadingTests
                      End Sub)
     End Sub
 
-    ' 体验阅读 from the chapter: two pages of it, the next two after 下一页; and the auto-read overlay
+    ' 体验阅读 from the chapter: its first two pages, the next two after 下一页; and the auto-read overlay
     ' (frmScreen + frmScreenRead).
     <Fact>
     Public Sub ExperienceReaderAndAutoReadOverlayShowTheChapter()
@@ -369,7 +369,7 @@ Public Class ReadingTests
                          mOnForm = Function(x)
                                        Dim r As BestReader.frmAllRead = TryCast(x, BestReader.frmAllRead)
                                        If r Is Nothing OrElse r.mSavePage < 1 Then Return False
-                                       title = r.ToolStripStatusLabel4.Text & "|" & r.AllRead1.RichTextBox0.Text.Substring(0, 5)
+                                       title = r.ToolStripStatusLabel4.Text & "|" & r.AllRead1.RichTextBox1.Text.Substring(0, 5)
                                        pages.AddRange({r.AllRead1.RichTextBox1.Text, r.AllRead1.RichTextBox2.Text})
                                        r.ToolStripStatusLabel1.PerformClick()
                                        pages.AddRange({r.AllRead1.RichTextBox1.Text, r.AllRead1.RichTextBox2.Text, r.AllRead1.RichTextBox0.Text})

@@ -243,6 +243,10 @@ Public Class ToolsTests
         a.DVMoney.Rows(row).Cells(6).Value = pay
         a.DVMoney.CurrentCell = a.DVMoney.Rows(row).Cells(5)
         Raise(a, "DV_TBILL_CONTENT_CellClick", a.DVMoney, New DataGridViewCellEventArgs(5, row))
+        ' Mono then raises the grid's Click for the same cell: the editor stays.
+        Dim cell As System.Drawing.Rectangle = a.DVMoney.GetCellDisplayRectangle(5, row, True)
+        Raise(a, "DVMoney_Click", a.DVMoney, New MouseEventArgs(MouseButtons.Left, 1, cell.X + 2, cell.Y + 2, 0))
+        Assert.Same(a.DVMoney, a.TextBoxMoney.Parent)
         a.TextBoxMoney.Text = amount
         Raise(a, "TextBoxMoney_LostFocus", a.TextBoxMoney, EventArgs.Empty)
     End Sub

@@ -245,9 +245,9 @@ Public Class frmAllRead
         Timer2.Enabled = False
         If mBooPage = False Then
             mBooPage = True
-            ' Restores the saved position. The loop runs mSavePage + 1 times, e.g. mSavePage = 3
-            ' sends four PGDN presses before NextPage shows the following spread.
-            For i = 0 To mSavePage
+            ' Restores the saved position: mSavePage screens, e.g. mSavePage = 3 turns three
+            ' screens before NextPage shows the following spread, and a fresh open turns none.
+            For i = 1 To mSavePage
                 AllRead1.RichTextBox0.Focus()
                 PageKey(AllRead1.RichTextBox0, 1)
                 Application.DoEvents()

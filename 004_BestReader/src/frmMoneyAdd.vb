@@ -107,6 +107,7 @@ Public Class frmMoneyAdd
 
                 DVMoney.Controls.Add(PowerComboBox3)
                 PowerComboBox3.Tag = Nothing
+                PowerComboBox3.Focus()
                 PowerComboBox3.DroppedDown = True
             Case 3
                 ComboBoxType.Items.Clear()
@@ -132,6 +133,7 @@ Public Class frmMoneyAdd
                 ComboBoxType.Text = DVMoney.Item(e.ColumnIndex, e.RowIndex).Value.ToString()
                 DVMoney.Controls.Add(ComboBoxType)
                 ComboBoxType.Tag = Nothing
+                ComboBoxType.Focus()
                 ComboBoxType.DroppedDown = True
             Case 4
                 '摘要
@@ -160,6 +162,7 @@ Public Class frmMoneyAdd
                 ComboBoxPay.Text = DVMoney.Item(e.ColumnIndex, e.RowIndex).Value.ToString()
                 DVMoney.Controls.Add(ComboBoxPay)
                 ComboBoxPay.Tag = Nothing
+                ComboBoxPay.Focus()
                 ComboBoxPay.DroppedDown = True
         End Select
     End Sub
@@ -561,6 +564,8 @@ Public Class frmMoneyAdd
     End Sub
 
     Private Sub DVMoney_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DVMoney.Click
+        ' A click on a cell keeps the editor its CellClick placed (Mono raises CellClick before Click).
+        If TypeOf e Is MouseEventArgs AndAlso DVMoney.HitTest(CType(e, MouseEventArgs).X, CType(e, MouseEventArgs).Y).Type = DataGridViewHitTestType.Cell Then Return
         DVMoney.Controls.Clear()
     End Sub
 

@@ -88,8 +88,12 @@ Namespace Global.Downloader.Core
                 Raise(Sub() RaiseEvent DownloadError(Me, New DownloadErrorEventArgs(ex.Message, ex)))
             End Try
             Dim aborted As Boolean = _abort
-            _running = False
-            Raise(Sub() RaiseEvent DownloadCompleted(Me, New DownloadCompleteEventArgs(ok, aborted)))
+            ' IsRunning turns False on the caller's thread, just before DownloadCompleted: a timer there
+            ' that starts the next download on IsRunning False then runs after this one's handlers.
+            Raise(Sub()
+                      _running = False
+                      RaiseEvent DownloadCompleted(Me, New DownloadCompleteEventArgs(ok, aborted))
+                  End Sub)
         End Sub
 
         ' Posts the handlers to the caller's thread without waiting for them (its message loop may be
