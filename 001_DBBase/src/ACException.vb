@@ -47,12 +47,14 @@ Public Class ACException
     End Sub
 
     Public Sub New(ByVal sysParams As String(), ByVal errorCode As String, ByVal innerException As Exception)
+        MyBase.New(Nothing, innerException)
         InitializeEnvironmentInformation()
         m_message = ResourceCenter.ReadErrorMessage(sysParams, errorCode)
         m_innerException = innerException
     End Sub
 
     Public Sub New(ByVal sysParams As String(), ByVal errorCode As String, ByVal errorMessage As String, ByVal isPrefix As Boolean, ByVal innerException As Exception)
+        MyBase.New(Nothing, innerException)
         InitializeEnvironmentInformation()
         m_message = ResourceCenter.ReadErrorMessage(sysParams, errorCode)
         If errorMessage Is Nothing Then
@@ -67,6 +69,7 @@ Public Class ACException
     End Sub
 
     Public Sub New(ByVal sysParams As String(), ByVal errorCode As String, ByVal prefixErrorMessage As String, ByVal suffixErrorMessage As String, ByVal innerException As Exception)
+        MyBase.New(Nothing, innerException)
         InitializeEnvironmentInformation()
         If prefixErrorMessage Is Nothing Then prefixErrorMessage = String.Empty
         If suffixErrorMessage Is Nothing Then suffixErrorMessage = String.Empty
