@@ -181,14 +181,17 @@ Public Class AppDB
         Dim strUpdateTIDF As String
         Try
             '从系统数据表中得到最大序号
-            strSQL = "select  TOP 1 " & Key & " from " & Table & " order by " & Key & " DESC"
-            ds = getDataSet(sysParams, strSQL)
-            If ds.Tables(0).Rows.Count > 0 Then
-                lngTIDF = CLng(GetNumbers(ds.Tables(0).Rows(0)(Key).ToString))
-                '更新TIDF,因为库中已经存在该序号的记录。取下一号码开始创建
-                strUpdateTIDF = "update TIDF set idf_value=" & lngTIDF & " where idf_col ='" & Replace(Key, "'", "''") & "' and idf_site='" & Replace(sysParams(0), "'", "''") & "' and idf_table='" & Replace(Table, "'", "''") & "'"
-                ExecuteSql(sysParams, strUpdateTIDF)
-            End If
+            For Each strKey As String In Key.Split(",")
+                If strKey = "" Then Continue For
+                strSQL = "select  TOP 1 " & strKey & " from " & Table & " order by " & strKey & " DESC"
+                ds = getDataSet(sysParams, strSQL)
+                If ds.Tables(0).Rows.Count > 0 Then
+                    lngTIDF = CLng(GetNumbers(ds.Tables(0).Rows(0)(strKey).ToString))
+                    '更新TIDF,因为库中已经存在该序号的记录。取下一号码开始创建
+                    strUpdateTIDF = "update TIDF set idf_value=" & lngTIDF & " where idf_col ='" & Replace(strKey, "'", "''") & "' and idf_site='" & Replace(sysParams(0), "'", "''") & "' and idf_table='" & Replace(Table, "'", "''") & "'"
+                    ExecuteSql(sysParams, strUpdateTIDF)
+                End If
+            Next
 
             Return ds
         Catch ex As Exception
@@ -215,6 +218,9 @@ Public Class AppDB
                 strnumber += item.ToString()
             End If
         Next
+        If strnumber = "" Then
+            strnumber = "0"
+        End If
         Return strnumber
     End Function
 
@@ -276,7 +282,15 @@ Public Class AppDB
             '2、定义sql语句
             Dim sql As String = "select * from " & Table & " WHERE " & sqlQuery
             '3、得到数据表
-            Dim ds As DataSet = DbUtil.GetDataSetTable(sysParams, sql, Table)
+            Dim ds As DataSet = Nothing
+            Select Case sysParams(6)
+                Case "0"    ''odbc
+                    ds = DbUtil.GetDataSetTable(sysParams, sql, Table)
+                Case Else   ''web
+                    My.Settings.DBBase_localhost_WebService = sysParams(7)
+                    Dim objWeb As New localhost.WebService()
+                    ds = objWeb.GetDataSetTable(sysParams, sql, Table)
+            End Select
             '5、更新表
 
             If ds.Tables(0).Rows.Count > 0 Then
@@ -552,7 +566,7 @@ Public Class AppDB
             sql = sql + " where " + strQuery
         End If
         If tmpFieldStr <> "" Then
-            sql = Replace(sql, "*", tmpFieldStr)
+            sql = Replace(sql, "*", tmpFieldStr, 1, 1)
         End If
 
         Select Case sysParams(6)
