@@ -103,6 +103,7 @@ Public Class ComboData
         Dim dr As DataRow
         Dim ds As DataSet
         Dim intIndex, intCurrentIndex As Integer
+        Dim strSqlText As String
 
         strNameField1 = ""
         If strNameField <> "" Then strNameField1 = strNameField
@@ -113,12 +114,13 @@ Public Class ComboData
                 strNameField1 = strValueField
             End If
         End If
-        If strSql = "" Then strSql = "select * from " + strTable
-        If strQuery <> "" Then strSql = strSql + " where " + strQuery
+        strSqlText = strSql
+        If strSqlText = "" Then strSqlText = "select * from " + strTable
+        If strQuery <> "" Then strSqlText = strSqlText + " where " + strQuery
         If strNameField1 <> "" Then
-            strSql = Replace(strSql, "*", strNameField1)
+            strSqlText = Replace(strSqlText, "*", strNameField1)
         End If
-        ds = AppDB.getDataSet(sysParams, strSql)
+        ds = AppDB.getDataSet(sysParams, strSqlText)
         intIndex = 0
         intCurrentIndex = 0
         If comValue.Tag Is Nothing Then comValue.Tag = ""
@@ -164,6 +166,7 @@ Public Class ComboData
                     Return
                 End If
             Next
+            comV.SelectedIndex = 0
         End If
     End Sub
 #End Region
