@@ -154,10 +154,13 @@ Public Class DbTests
         item.Tables(0).Rows(0)("B_NAME") = "dal2"
         Assert.True(dal.Update(sp, item))
         Assert.Equal("dal2", Rows("select B_NAME from TBOOK")(0)(0))
+        item.Tables(0).Rows(0)("B_NAME") = "dal3"
+        dal.AddUpdateDel(sp, item)
+        Assert.Equal("dal3", Rows("select B_NAME from TBOOK")(0)(0))
 
         Assert.True(dal.Delete(sp, fc))
         Assert.Equal(0, Rows("select * from TBOOK").Count)
-        Assert.Equal({"ADD", "UPDATE", "DELETE"}, Rows("select SYS_LOG_ACTION from TSYS_LOG order by SYS_LOG_ID").Cast(Of DataRow).Select(Function(r) r(0).ToString))
+        Assert.Equal({"ADD", "UPDATE", "UPDATE", "DELETE"}, Rows("select SYS_LOG_ACTION from TSYS_LOG order by SYS_LOG_ID").Cast(Of DataRow).Select(Function(r) r(0).ToString))
     End Sub
 
     <Fact>

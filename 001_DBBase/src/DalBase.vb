@@ -258,7 +258,15 @@ Public Class DalBase
         End If
 
         'Write log info
-        WriteSysLog(sysParams, "ADD", ds, m_tableName)
+        Dim dsAdded As DataSet = ds.GetChanges(DataRowState.Added)
+        If dsAdded IsNot Nothing Then WriteSysLog(sysParams, "ADD", dsAdded, m_tableName)
+        Dim dsModified As DataSet = ds.GetChanges(DataRowState.Modified)
+        If dsModified IsNot Nothing Then WriteSysLog(sysParams, "UPDATE", dsModified, m_tableName)
+        Dim dsDeleted As DataSet = ds.GetChanges(DataRowState.Deleted)
+        If dsDeleted IsNot Nothing Then
+            dsDeleted.RejectChanges()
+            WriteSysLog(sysParams, "DELETE", dsDeleted, m_tableName)
+        End If
 
         DbUtil.CommonManipulate(sysParams, ds)
 
@@ -595,7 +603,9 @@ Public Class DalBase
         Dim currentDatatRow As DataRow
         strSql = "SELECT * FROM " & m_tableName & " WHERE " & DbUtil.BuildAndSqlWhere(sysParams, fieldCollection)
         ds = AppDB.getDataSet(sysParams, strSql, m_tableName, "", "", "")
-        currentDatatRow = ds.Tables(0).Rows(0)
+        If ds.Tables(0).Rows.Count > 0 Then
+            currentDatatRow = ds.Tables(0).Rows(0)
+        End If
         Dim checkedFieldCol As New CheckedCollection
         Return checkedFieldCol
     End Function
