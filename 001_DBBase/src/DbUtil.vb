@@ -230,12 +230,22 @@ Public Class DbUtil
             Dim srcNameConn As New OleDbConnection(srcNameConstr)
             Dim srcNameCmd As New OleDbCommand(sql, srcNameConn)
             srcNameConn.Open()
-            Return srcNameCmd.ExecuteReader(CommandBehavior.CloseConnection)
+            Try
+                Return srcNameCmd.ExecuteReader(CommandBehavior.CloseConnection)
+            Catch
+                srcNameConn.Close()
+                Throw
+            End Try
         Else
             Dim srcNameConn As New SqlConnection(srcNameConstr)
             Dim srcNameCmd As New SqlCommand(sql, srcNameConn)
             srcNameConn.Open()
-            Return srcNameCmd.ExecuteReader(CommandBehavior.CloseConnection)
+            Try
+                Return srcNameCmd.ExecuteReader(CommandBehavior.CloseConnection)
+            Catch
+                srcNameConn.Close()
+                Throw
+            End Try
         End If
         'sql 要执行的sql语句
     End Function
@@ -251,7 +261,7 @@ Public Class DbUtil
             srcNameCmd.CommandText = spName
             srcNameCmd.Connection = srcNameConn
             For Each sp As SqlParameter In paramCol
-                srcNameCmd.Parameters.Add(sp)
+                srcNameCmd.Parameters.Add(ToOleDbParameter(sp))
             Next
             Try
                 srcNameConn.Open()
@@ -281,6 +291,13 @@ Public Class DbUtil
         End If
         Return True
     End Function
+
+    Private Shared Function ToOleDbParameter(ByVal sp As SqlParameter) As OleDbParameter
+        Dim op As New OleDbParameter(sp.ParameterName, sp.Value)
+        op.Direction = sp.Direction
+        op.Size = sp.Size
+        Return op
+    End Function
 #End Region
 
 #Region "调用存储获取数据集"
@@ -290,25 +307,33 @@ Public Class DbUtil
         If srcNameConstr.IndexOf("Provider") >= 0 Then
             Dim srcNameConn As New OleDbConnection(srcNameConstr)
             srcNameConn.Open()
-            Dim srcNameDa As New OleDbDataAdapter
-            Dim srcNameCmd As New OleDbCommand(mySPName, srcNameConn)
-            srcNameCmd.CommandType = CommandType.StoredProcedure
-            For Each sp As SqlParameter In paramCol
-                srcNameCmd.Parameters.Add(sp)
-            Next
-            srcNameDa.SelectCommand = srcNameCmd
-            srcNameDa.Fill(myds)
+            Try
+                Dim srcNameDa As New OleDbDataAdapter
+                Dim srcNameCmd As New OleDbCommand(mySPName, srcNameConn)
+                srcNameCmd.CommandType = CommandType.StoredProcedure
+                For Each sp As SqlParameter In paramCol
+                    srcNameCmd.Parameters.Add(ToOleDbParameter(sp))
+                Next
+                srcNameDa.SelectCommand = srcNameCmd
+                srcNameDa.Fill(myds)
+            Finally
+                srcNameConn.Close()
+            End Try
         Else
             Dim srcNameConn As New SqlConnection(srcNameConstr)
             srcNameConn.Open()
-            Dim srcNameDa As New SqlDataAdapter
-            Dim srcNameCmd As New SqlCommand(mySPName, srcNameConn)
-            srcNameCmd.CommandType = CommandType.StoredProcedure
-            For Each sp As SqlParameter In paramCol
-                srcNameCmd.Parameters.Add(sp)
-            Next
-            srcNameDa.SelectCommand = srcNameCmd
-            srcNameDa.Fill(myds)
+            Try
+                Dim srcNameDa As New SqlDataAdapter
+                Dim srcNameCmd As New SqlCommand(mySPName, srcNameConn)
+                srcNameCmd.CommandType = CommandType.StoredProcedure
+                For Each sp As SqlParameter In paramCol
+                    srcNameCmd.Parameters.Add(sp)
+                Next
+                srcNameDa.SelectCommand = srcNameCmd
+                srcNameDa.Fill(myds)
+            Finally
+                srcNameConn.Close()
+            End Try
         End If
         Return myds
     End Function
@@ -319,29 +344,37 @@ Public Class DbUtil
         If srcNameConstr.IndexOf("Provider") >= 0 Then
             Dim srcNameConn As New OleDbConnection(srcNameConstr)
             srcNameConn.Open()
-            Dim srcNameDa As New OleDbDataAdapter
-            Dim srcNameCmd As New OleDbCommand(mySPName, srcNameConn)
-            srcNameCmd.CommandType = CommandType.StoredProcedure
-            For Each sp As SqlParameter In paramCol
-                srcNameCmd.Parameters.Add(sp)
-            Next
-            srcNameDa.SelectCommand = srcNameCmd
-            Dim startTemp As Integer
-            startTemp = pageSize * (pageNo - 1)
-            srcNameDa.Fill(myds, startTemp, pageSize, tableName)
+            Try
+                Dim srcNameDa As New OleDbDataAdapter
+                Dim srcNameCmd As New OleDbCommand(mySPName, srcNameConn)
+                srcNameCmd.CommandType = CommandType.StoredProcedure
+                For Each sp As SqlParameter In paramCol
+                    srcNameCmd.Parameters.Add(ToOleDbParameter(sp))
+                Next
+                srcNameDa.SelectCommand = srcNameCmd
+                Dim startTemp As Integer
+                startTemp = pageSize * (pageNo - 1)
+                srcNameDa.Fill(myds, startTemp, pageSize, tableName)
+            Finally
+                srcNameConn.Close()
+            End Try
         Else
             Dim srcNameConn As New SqlConnection(srcNameConstr)
             srcNameConn.Open()
-            Dim srcNameDa As New SqlDataAdapter
-            Dim srcNameCmd As New SqlCommand(mySPName, srcNameConn)
-            srcNameCmd.CommandType = CommandType.StoredProcedure
-            For Each sp As SqlParameter In paramCol
-                srcNameCmd.Parameters.Add(sp)
-            Next
-            srcNameDa.SelectCommand = srcNameCmd
-            Dim startTemp As Integer
-            startTemp = pageSize * (pageNo - 1)
-            srcNameDa.Fill(myds, startTemp, pageSize, tableName)
+            Try
+                Dim srcNameDa As New SqlDataAdapter
+                Dim srcNameCmd As New SqlCommand(mySPName, srcNameConn)
+                srcNameCmd.CommandType = CommandType.StoredProcedure
+                For Each sp As SqlParameter In paramCol
+                    srcNameCmd.Parameters.Add(sp)
+                Next
+                srcNameDa.SelectCommand = srcNameCmd
+                Dim startTemp As Integer
+                startTemp = pageSize * (pageNo - 1)
+                srcNameDa.Fill(myds, startTemp, pageSize, tableName)
+            Finally
+                srcNameConn.Close()
+            End Try
         End If
         Return myds
     End Function
@@ -382,7 +415,9 @@ Public Class DbUtil
                     srcNameConn.Close()
                 Catch ex As DBConcurrencyException
                     srcNameConn.Close()
+                    Return False
                 Finally
+                    srcNameConn.Close()
                     srcNameDa.Dispose()
                 End Try
             Else
@@ -405,7 +440,9 @@ Public Class DbUtil
                     srcNameConn.Close()
                 Catch ex As DBConcurrencyException
                     srcNameConn.Close()
+                    Return False
                 Finally
+                    srcNameConn.Close()
                     srcNameDa.Dispose()
                 End Try
             End If
@@ -447,11 +484,11 @@ Public Class DbUtil
         Return SqlStr(value)
     End Function
     Public Shared Function SqlIn(ByVal stringValue As String, ByVal datatype As FieldDataType) As String
-        If (stringValue.Trim & "") Then
-            If (stringValue.Trim.Substring(0, 1) & "(") Then
+        If (stringValue.Trim <> "") Then
+            If (stringValue.Trim.Substring(0, 1) <> "(") Then
                 Select Case datatype
                     Case FieldDataType.FldString, FieldDataType.FldDateTime
-                        If (stringValue.Substring(1, stringValue.Length - 1).Trim.Substring(0, 1) & "'") Then
+                        If (stringValue.Trim.Substring(0, 1) <> "'") Then
                             Dim parts() As String = stringValue.Trim.Split(","c)
                             For i As Integer = 0 To parts.Length - 1
                                 parts(i) = SqlStr(parts(i))
