@@ -20,25 +20,30 @@ Public Class IDGenerator
         End Select
     End Function
 
-    Private Shared Sub UpdateData(ByVal SysParams() As String, ByVal ColID As String, ByVal Sequence As Integer)
+    ''' <summary>
+    ''' Steps the counter only while it still holds OldValue. Returns False when another client
+    ''' stepped it first, so the caller reads it again.
+    ''' </summary>
+    Private Shared Function UpdateData(ByVal SysParams() As String, ByVal ColID As String, ByVal OldValue As Integer, ByVal Sequence As Integer) As Boolean
         Dim Sql As String
+        Dim Count As Integer
         Sql = "UPDATE TIDF"
         Sql = Sql & " SET IDF_VALUE  = {0} "
-        Sql = Sql & " WHERE IDF_COL = '{1}' "
-        Sql = String.Format(Sql, Sequence, Replace(ColID, "'", "''"))
+        Sql = Sql & " WHERE IDF_COL = '{1}' AND IDF_VALUE = {2} "
+        Sql = String.Format(Sql, Sequence, Replace(ColID, "'", "''"), OldValue)
         Select Case SysParams(6)
             Case "0"
-                If DbUtil.ExecuteSql(SysParams, Sql) <> 1 Then
-                    Throw New ACException(SysParams, "01.001.00008")
-                End If
+                Count = DbUtil.ExecuteSql(SysParams, Sql)
             Case Else
                 My.Settings.DBBase_localhost_WebService = SysParams(7)
                 Dim WS As New localhost.WebService()
-                If WS.ExecuteSql(SysParams, Sql) <> 1 Then
-                    Throw New ACException(SysParams, "01.001.00008")
-                End If
+                Count = WS.ExecuteSql(SysParams, Sql)
         End Select
-    End Sub
+        If Count > 1 Then
+            Throw New ACException(SysParams, "01.001.00008")
+        End If
+        Return Count = 1
+    End Function
 
     Public Shared Function GenerateID(ByVal SysParams() As String, ByVal ColID As String) As String
         Dim ds As DataSet
@@ -58,16 +63,20 @@ Public Class IDGenerator
         ' Read and step the counter as one: background saves (e.g. BestReader's chapter downloads)
         ' run at the same time and would otherwise get the same ID.
         SyncLock GetType(IDGenerator)
-        ds = GetColIDData(SysParams, ColID)
-        If ds.Tables(0).Rows.Count > 0 Then
-            dr = ds.Tables(0).Rows(0)
-            strPrefix = dr("IDF_PREFIX").ToString.Trim
-            str = dr("IDF_SUFFIX").ToString.Trim
-            intStep = Convert.ToInt32(dr("IDF_STEP").ToString.Trim)
-            intlength = Convert.ToInt32(dr("IDF_LENGTH").ToString.Trim)
-            idseq = Convert.ToInt32(dr("IDF_VALUE").ToString.Trim)
-            UpdateData(SysParams, ColID, idseq + intStep)
-        End If
+        Do
+            ds = GetColIDData(SysParams, ColID)
+            If ds.Tables(0).Rows.Count > 0 Then
+                dr = ds.Tables(0).Rows(0)
+                strPrefix = dr("IDF_PREFIX").ToString.Trim
+                str = dr("IDF_SUFFIX").ToString.Trim
+                intStep = Convert.ToInt32(dr("IDF_STEP").ToString.Trim)
+                intlength = Convert.ToInt32(dr("IDF_LENGTH").ToString.Trim)
+                idseq = Convert.ToInt32(dr("IDF_VALUE").ToString.Trim)
+                If UpdateData(SysParams, ColID, idseq, idseq + intStep) Then Exit Do
+            Else
+                Exit Do
+            End If
+        Loop
         End SyncLock
 
         If strPrefix.Trim <> "" Then
