@@ -202,6 +202,7 @@ Public Class DbTests
         list.mListName = New ListBox : list.mListValue = New ListBox
         list.mStrTable = "TBOOK" : list.mStrQuery = "B_ID='" & a & "'" : list.mStrNameField = "B_NAME" : list.mStrValueField = "B_ID"
         list.Get_SYS_DATA(sp)
+        list.Get_SYS_DATA(sp) ' a reload builds its where clause afresh
         Assert.Equal({a}, list.mListValue.Items.Cast(Of String))
     End Sub
 

@@ -114,12 +114,13 @@ Public Class ListData
                 strNameField1 = strValueField
             End If
         End If
-        If strSql = "" Then strSql = "select * from " + strTable
-        If strQuery <> "" Then strSql = strSql + " where " + strQuery
+        Dim strSqlText As String = strSql
+        If strSqlText = "" Then strSqlText = "select * from " + strTable
+        If strQuery <> "" Then strSqlText = strSqlText + " where " + strQuery
         If strNameField1 <> "" Then
-            strSql = Replace(strSql, "*", strNameField1)
+            strSqlText = Replace(strSqlText, "*", strNameField1)
         End If
-        ds = AppDB.getDataSet(sysParams, strSql)
+        ds = AppDB.getDataSet(sysParams, strSqlText)
         intIndex = 0
         intCurrentIndex = 0
         listName.Items.Clear()
