@@ -48,7 +48,7 @@ Public NotInheritable Class ResourceCenter
         Dim sbErrorMsg As New System.Text.StringBuilder
         Dim beginStr As String = "02.001."
         For i As Integer = 1 To 99 Step 1
-            strErrorcode = "00000" + CStr(i)
+            strErrorcode = i.ToString("000000")
             strErrorcode = beginStr + strErrorcode
             xnErrorcode = xd.SelectSingleNode("/TipMessage/" + sysParams(4) + "/Msg_" + strErrorcode)
             If xnErrorcode Is Nothing Then
@@ -58,7 +58,7 @@ Public NotInheritable Class ResourceCenter
             If (strMsg Is Nothing Or strMsg = "") Then
                 strMsg = "The TipMessage code is not fount!"
             End If
-            sbErrorMsg.Append("var _ERROR_" + strErrorcode)
+            sbErrorMsg.Append("var _ERROR_" + strErrorcode.Replace(".", "_") + " = """ + strMsg + """;")
         Next
         Return sbErrorMsg.ToString
     End Function
