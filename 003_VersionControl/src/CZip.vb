@@ -21,6 +21,8 @@ Public Class CZip
 
     End Function
     Public Function ZipFile(ByVal SourceFile As String, ByVal TargetFile As String) As String
+        Dim Fs As FileStream = Nothing
+        Dim zipStream As ZipOutputStream = Nothing
         Try
             If Not My.Computer.FileSystem.FileExists(SourceFile) Then
                 Throw New Exception("要壓縮的檔案【" & SourceFile & "】不存在")
@@ -29,8 +31,7 @@ Public Class CZip
             Dim TmpZ As ZipEntry
             Dim FName As String
             Dim FileSo As oFile
-            Dim Fs As FileStream
-            Dim zipStream As New ZipOutputStream(File.Create(TargetFile))
+            zipStream = New ZipOutputStream(File.Create(TargetFile))
             ' 9 is the highest SharpZipLib compression level.
             zipStream.SetLevel(9)
             FName = SourceFile
@@ -54,6 +55,9 @@ Public Class CZip
             Return "Success"
         Catch ex As Exception
             Throw New Exception(ex.Message)
+        Finally
+            If Fs IsNot Nothing Then Fs.Close()
+            If zipStream IsNot Nothing Then zipStream.Close()
         End Try
     End Function
     Public Function UnZipFile(ByVal SourceFile As String, ByVal TargetDir As String) As String
@@ -104,7 +108,7 @@ Public Class oFile
         End Set
     End Property
     ''' <summary>
-    ''' Equals the constructor's input only when the name contains exactly one dot.
+    ''' Equals the constructor's input only when the name contains a dot.
     ''' </summary>
     Public ReadOnly Property FullFileName As String
         Get
@@ -118,9 +122,9 @@ Public Class oFile
     Public Sub New(thisFullFileName As String)
         Dim sTmp As String
         sTmp = Split(thisFullFileName, "\")(Split(thisFullFileName, "\").Length - 1)
-        ' A name without a dot has no element (1), so this throws.
-        m_Exten = Split(sTmp, ".")(1)
-        m_FileName = Replace(sTmp, "." & m_Exten, "")
+        ' A name without a dot gives a negative length to Left, so this throws.
+        m_Exten = Split(sTmp, ".")(Split(sTmp, ".").Length - 1)
+        m_FileName = Left(sTmp, Len(sTmp) - Len(m_Exten) - 1)
         m_Path = Replace(thisFullFileName, "\" & sTmp, "")
     End Sub
 
