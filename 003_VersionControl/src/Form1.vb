@@ -25,9 +25,7 @@ Public Class Form1
     End Sub
     Private Sub updateMainFile()
         '单击执行按钮，开始更新文件
-        On Error Resume Next
-        ' The main program is ended first so its files can be overwritten by the copy below.
-        killMainProgram()
+        On Error GoTo UpdateFailed
         ' The temporary folder is recreated empty so files left by an earlier run are not copied
         ' over the install.
         Dim tmpDir As String = G_STARTPATH & "update\tmp"
@@ -40,6 +38,8 @@ Public Class Form1
         ' ListBox1.Text is the selected package. Files are only copied and the program only
         ' restarted when extraction raised no exception.
         If UnZip(G_STARTPATH & "update\" & ListBox1.Text, tmpDir) Then
+            ' The main program is ended first so its files can be overwritten by the copy below.
+            killMainProgram()
             CopyDirectory(tmpDir, G_STARTPATH)
             Directory.Delete(tmpDir, True)
             Threading.Thread.Sleep(200)
@@ -48,12 +48,17 @@ Public Class Form1
             Shell(G_STARTPATH & "BestReader.exe", AppWinStyle.MinimizedFocus)
         End If
         Application.Exit()
+        Exit Sub
+UpdateFailed:
+        MsgBox(Err.Description, MsgBoxStyle.Critical, "系统提示")
+        Application.Exit()
     End Sub
 
     Private Sub killMainProgram()
         Dim pro() As Process = Process.GetProcessesByName("BestReader")
         For i As Integer = 0 To pro.Length - 1
             pro(i).Kill()
+            pro(i).WaitForExit()
         Next
     End Sub
 
@@ -69,7 +74,7 @@ Public Class Form1
             _zip.UnZipFile(Source, ObjectFold)
             UnZip = True
         Catch ex As Exception
-            Directory.Delete(ObjectFold)
+            Directory.Delete(ObjectFold, True)
         End Try
     End Function
 
