@@ -7,6 +7,7 @@ Public Class ADFlash
     Public Sub iniSwf(ByVal flv As String)
         Dim axShockwaveFlash1 As Object = New AxShockwaveFlashObjects.AxShockwaveFlash
         Me.Controls.Add(axShockwaveFlash1)
+        AddHandler CType(axShockwaveFlash1, AxShockwaveFlashObjects.AxShockwaveFlash).Click, AddressOf AxShockwaveFlash1_Click
         With axShockwaveFlash1
             ' Dock Fill overrides the Location and Size set below.
             .Dock = DockStyle.Fill
