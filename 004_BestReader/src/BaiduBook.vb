@@ -20,18 +20,20 @@ Public Class BaiduBook
         Try
             Dim worker As BackgroundWorker = TryCast(sender, BackgroundWorker)
 
-            ' Errors are caught and shown here, so they never reach e.Error in the completed
-            ' handler.
+            ' Errors are logged here and read as an empty page, so the completed handler goes on
+            ' to the next page.
             e.Result = modWeb.GetSourceHtml(mSearchUrl)
+            If worker.CancellationPending Then e.Cancel = True
 
         Catch ex As Exception
             ShowStandardError(ex, "bwAsyncSearch_DoWork BaiduBook")
+            e.Result = ""
         End Try
     End Sub
 
     Public Sub startRunBGSearch()
         Try
-            ' A call while a fetch is running starts nothing new.
+            ' A call while a fetch is running cancels it; the fetch starts again once the cancelled one ends.
             If m_AsyncWorkerSearch.IsBusy Then
                 m_AsyncWorkerSearch.CancelAsync()
             Else
@@ -51,6 +53,7 @@ Public Class BaiduBook
             If Not (e.Error Is Nothing) Then
                 MessageBox.Show(e.Error.Message)
             ElseIf e.Cancelled Then
+                startRunBGSearch()
             Else
                 Dim mSearchString As String = ""
                 ' The image stays visible only until the first page arrives.
