@@ -108,7 +108,7 @@ Public Class BaiduMusic
             End If
 
         Catch ex As Exception
-
+            ShowStandardError(ex, "bwAsyncSearch_RunWorkerCompleted")
         End Try
     End Sub
 
@@ -147,7 +147,8 @@ Public Class BaiduMusic
     End Sub
 
     Private Sub UpdateToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UpdateToolStripMenuItem.Click
-        ' Existing rows are not cleared, so a refresh adds its rows below the earlier ones.
+        ' Existing rows are cleared, so a refresh replaces the earlier ones.
+        DVList.Rows.Clear()
         mIRows = 1
         mIPage = 1
         mSearchUrl = "http://list.mp3.baidu.com/topso/mp3topsong.html?top2"
