@@ -91,7 +91,7 @@ Public Class ChapDownload
 
             mSearchUrl = _DVList.Rows(mRows).Cells("link").Value.ToString()
             ' Cell 0 shows image 6 while this row is fetched and image 0 after it completes.
-            _DVList.Rows(mRows).Cells(0).Value = frmNC.ImageListFlag.Images(6)
+            _DVList.Invoke(New MethodInvoker(Sub() _DVList.Rows(mRows).Cells(0).Value = frmNC.ImageListFlag.Images(6)))
             ' The fetch routine is chosen by a substring of the link. Douban and shulou links each
             ' get their own routine, and all others use GetSourceHtml.
             If mSearchUrl.IndexOf("douban") > -1 Then
@@ -131,6 +131,8 @@ Public Class ChapDownload
             If e.Error IsNot Nothing Then
                 MessageBox.Show(e.Error.Message)
             ElseIf e.Cancelled = True Then
+            ElseIf e.Result Is Nothing Then
+                _PBar.Visible = False
             Else
                 Dim mBookContent As String = ""
                 Dim Book As New VIPSearch.BookGet
@@ -174,8 +176,8 @@ Public Class ChapDownload
                     ' saved in the same second therefore still sort in save order; a counter of 42
                     ' gives suffix 000042.
                     maValue(12, icolCount) = "BC_SORT〓" + Format(Now, "yyyyMMddHHmmss") + Format(G_SORT_COUNT, "000000")
-                    maValue(13, icolCount) = "BC_CREATE_DATE〓" + Format(Now, "yyyy-MM-dd hh:mm:ss")
-                    maValue(14, icolCount) = "BC_UPDATE_DATE〓" + Format(Now, "yyyy-MM-dd hh:mm:ss")
+                    maValue(13, icolCount) = "BC_CREATE_DATE〓" + Format(Now, "yyyy-MM-dd HH:mm:ss")
+                    maValue(14, icolCount) = "BC_UPDATE_DATE〓" + Format(Now, "yyyy-MM-dd HH:mm:ss")
                     maValue(15, icolCount) = "BC_USER〓" + sysParams(1)
                     ' Incremented after use so the next saved row gets a larger suffix.
                     G_SORT_COUNT += 1
@@ -208,7 +210,8 @@ Public Class ChapDownload
                 startRunBGSearch()
             End If
         Catch ex As Exception
-
+            ShowStandardError(ex, "bwAsyncSearch_RunWorkerCompleted ChapDownload")
+            _PBar.Visible = False
         End Try
     End Sub
     ''' <summary>
@@ -331,7 +334,7 @@ Public Class ChapUpdate
                     End If
                 Loop
                 mSearchUrl = _DVList.Rows(mRows).Cells(4).Value.ToString()
-                _DVList.Rows(mRows).Cells(2).Value = "检查更新..."
+                _DVList.Invoke(New MethodInvoker(Sub() _DVList.Rows(mRows).Cells(2).Value = "检查更新..."))
             End If
             e.Result = GetSourceHtml(mSearchUrl)
         Catch ex As Exception
@@ -355,7 +358,7 @@ Public Class ChapUpdate
         Try
             If e.Error IsNot Nothing Then
                 MessageBox.Show(e.Error.Message)
-            ElseIf e.Cancelled = True Then
+            ElseIf e.Cancelled = True OrElse e.Result Is Nothing Then
             Else
                 Dim Book As New VIPSearch.BookGet
                 ' In list mode the entries are separated by ▓. Their fields are separated by ◆ and
@@ -489,8 +492,8 @@ Public Class ChapUpdate
                             ' The suffix is the record index, so the third new chapter gets 000002
                             ' and list order is kept within one second.
                             mValue(12, icolCount) = "BC_SORT〓" + Format(Now, "yyyyMMddHHmmss") + Format(icolCount, "000000")
-                            mValue(13, icolCount) = "BC_CREATE_DATE〓" + Format(Now, "yyyy-MM-dd hh:mm:ss")
-                            mValue(14, icolCount) = "BC_UPDATE_DATE〓" + Format(Now, "yyyy-MM-dd hh:mm:ss")
+                            mValue(13, icolCount) = "BC_CREATE_DATE〓" + Format(Now, "yyyy-MM-dd HH:mm:ss")
+                            mValue(14, icolCount) = "BC_UPDATE_DATE〓" + Format(Now, "yyyy-MM-dd HH:mm:ss")
                             mValue(15, icolCount) = "BC_USER〓" + sysParams(1)
                             icolCount += 1
                         End If
