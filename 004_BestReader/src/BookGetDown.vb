@@ -21,6 +21,8 @@ Public Class BookGetDown
     ''' flight is mRow - 1.
     ''' </summary>
     Public mRow As Integer = 0
+    Private mContentClickRow As Integer = -1
+    Private mContentClickTime As DateTime = DateTime.MinValue
 
     Public Property URL() As String
         Get
@@ -144,9 +146,11 @@ Public Class BookGetDown
 
             Else
                 Dim strBookSouGou As String = ""
-                ' If DoWork caught an error, Result is Nothing, this line throws, and the outer
-                ' Catch ends the chain without a message.
-                If e.Result.ToString <> "" Then
+                ' If DoWork caught an error, Result is Nothing and is read as an empty page. A
+                ' per-row fetch still moves on to the next row.
+                Dim strResult As String = ""
+                If e.Result IsNot Nothing Then strResult = e.Result.ToString
+                If strResult <> "" OrElse mType <> "" Then
                     Select Case mType
                         Case ""
                             ''获取搜索地址
@@ -189,7 +193,9 @@ Public Class BookGetDown
                             End If
                         Case Else
                             Dim getBook As New VIPSearch.BookGet
-                            strBookSouGou = getBook.getSouGouLink(e.Result.ToString)
+                            If strResult <> "" Then
+                                strBookSouGou = getBook.getSouGouLink(strResult)
+                            End If
                             If strBookSouGou <> "" Then
                                 ' The resolved link goes in Tag, not Value. The double-click
                                 ' handler treats a missing Tag as not ready.
@@ -228,7 +234,9 @@ Public Class BookGetDown
             ' Columns 1 and 2 are the name and download links. The handler called here reads
             ' CurrentCell, not e.RowIndex.
             If e.ColumnIndex = 1 Or e.ColumnIndex = 2 Then
+                mContentClickRow = e.RowIndex
                 DVList_DoubleClick(Nothing, Nothing)
+                mContentClickTime = DateTime.Now
             End If
         Catch ex As Exception
             ShowStandardError(ex, "DVList_CellContentClick")
@@ -238,6 +246,9 @@ Public Class BookGetDown
     Private Sub DVList_DoubleClick(sender As Object, e As System.EventArgs) Handles DVList.DoubleClick
         Try
             If DVList.CurrentCell Is Nothing OrElse DVList.CurrentCell.RowIndex = -1 Then
+                Exit Sub
+            End If
+            If sender IsNot Nothing AndAlso DVList.CurrentCell.RowIndex = mContentClickRow AndAlso (DateTime.Now - mContentClickTime).TotalMilliseconds <= SystemInformation.DoubleClickTime Then
                 Exit Sub
             End If
             If DVList.Rows(DVList.CurrentCell.RowIndex).Cells("link").Tag Is Nothing Then
