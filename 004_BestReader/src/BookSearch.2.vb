@@ -42,6 +42,7 @@ Public Class BookSearch
       e.Result = (GetSourceHtml(mUrlXiaoshuo520))
     Catch ex As Exception
       ShowStandardError(ex, "bwAsyncSearch_DoWork frmmain")
+      e.Result = ""
     End Try
   End Sub
 
@@ -90,7 +91,10 @@ Public Class BookSearch
         End If
       End If
     Catch ee As Exception
-
+      mUrlXiaoshuo520 = ""
+      If (mUrlXiaoshuo520 = "" And mUrlPashu8 = "" And mUrlzuilu = "" And mUrl86zw = "") Then
+        PictureBox2.Visible = False
+      End If
     End Try
   End Sub
 
@@ -106,6 +110,7 @@ Public Class BookSearch
       e.Result = (GetSourceHtml(mUrlPashu8))
     Catch ex As Exception
       ShowStandardError(ex, "bwAsyncSearch_DoWork frmmain")
+      e.Result = ""
     End Try
   End Sub
 
@@ -163,6 +168,7 @@ Public Class BookSearch
       e.Result = (GetSourceHtml(mUrl86zw))
     Catch ex As Exception
       ShowStandardError(ex, "bwAsyncSearch_DoWork frmmain")
+      e.Result = ""
     End Try
   End Sub
 
@@ -220,6 +226,7 @@ Public Class BookSearch
       e.Result = (GetSourceHtml(mUrlzuilu))
     Catch ex As Exception
       ShowStandardError(ex, "bwAsyncSearch_DoWork frmmain")
+      e.Result = ""
     End Try
   End Sub
 
@@ -438,7 +445,7 @@ Public Class BookSearch
       My.Settings.SearchHistory = ""
       ListBox1.Visible = False
 
-    Else
+    ElseIf ListBox1.SelectedIndex <> -1 Then
       TextBoxKey.Text = ListBox1.Text
       Button1_Click(Nothing, Nothing)
     End If
