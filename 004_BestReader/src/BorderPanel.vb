@@ -23,6 +23,8 @@ Friend Class BorderPanel
         Dim r As Rectangle = Me.ClientRectangle
         ' Width and height minus one keep the right and bottom edges inside the client area, so
         ' all four sides show.
-        e.Graphics.DrawRectangle(New Pen(clr, 0), r.X, r.Y, r.Width - 1, r.Height - 1)
+        Using p As New Pen(clr, 0)
+            e.Graphics.DrawRectangle(p, r.X, r.Y, r.Width - 1, r.Height - 1)
+        End Using
     End Sub
 End Class
