@@ -32,9 +32,13 @@ Public Class DaQiGetImage
             ' The URL is mSearchUrl, then mPageID, "/", the page number and ".html"; with page 3
             ' this fetches ".../ent_huandeng/<mPageID>/3.html".
             e.Result = GetSourceHtml(mSearchUrl & mPageID & "/" & mIPage.ToString & ".html")
+            If worker IsNot Nothing AndAlso worker.CancellationPending Then
+                e.Cancel = True
+            End If
 
         Catch ex As Exception
             ShowStandardError(ex, "bwAsyncSearch_DoWork BaiduBook")
+            e.Result = ""
         End Try
     End Sub
 
