@@ -16,14 +16,16 @@ Public Class DaQiImage
         Try
             Dim worker As ComponentModel.BackgroundWorker = TryCast(sender, ComponentModel.BackgroundWorker)
             e.Result = modWeb.GetSourceHtml(mSearchUrl)
+            If worker.CancellationPending Then e.Cancel = True
         Catch ex As Exception
             ShowStandardError(ex, "bwAsyncSearch_DoWork BaiduBook")
+            e.Result = ""
         End Try
     End Sub
     Public Sub startRunBGSearch()
         Try
-            ' If a load is already running, this call only requests cancellation and does not
-            ' start another run.
+            ' If a load is already running, this call requests cancellation; the cancelled run's
+            ' completion starts mSearchUrl.
             If m_AsyncWorkerSearch.IsBusy Then
                 m_AsyncWorkerSearch.CancelAsync()
             Else
@@ -41,6 +43,7 @@ Public Class DaQiImage
             If e.Error IsNot Nothing Then
                 MessageBox.Show(e.Error.Message)
             ElseIf e.Cancelled Then
+                startRunBGSearch()
             Else
                 Dim StrSearchResult As String = ""
 
@@ -153,9 +156,9 @@ Public Class DaQiImage
         DVList.Rows.Clear()
         mIRows = 1
         mIPage = 1
-        ' Refresh starts from this index page. Later pages follow the mType pattern in the
+        ' Refresh starts from the first page for mType. Later pages follow the mType pattern in the
         ' completion handler.
-        mSearchUrl = "http://ent.daqi.com/focus/index.html"
+        mSearchUrl = If(mType = "", "http://ent.daqi.com/focus/index.html", "http://pic.daqi.com/editor/piclist/pic_pic/6837/" & mIPage.ToString & ".html")
         startRunBGSearch()
         Application.DoEvents()
     End Sub
