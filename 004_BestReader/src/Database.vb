@@ -49,9 +49,9 @@ Module Database
             NewFields(12) = "B_STATUS〓" & B_STATUS
             NewFields(13) = "B_USER〓" & B_USER
             ' Any text IsDate rejects, including an empty string, is replaced with the current
-            ' time as "yyyy-MM-dd hh:mm:ss".
+            ' time as "yyyy-MM-dd HH:mm:ss".
             If IsDate(B_CREATE_DATE) = False Then
-                B_CREATE_DATE = Format(Now, "yyyy-MM-dd hh:mm:ss")
+                B_CREATE_DATE = Format(Now, "yyyy-MM-dd HH:mm:ss")
             End If
             NewFields(14) = "B_CREATE_DATE〓" & B_CREATE_DATE
             NewFields(15) = "B_DOWITH〓" & B_DOWITH
