@@ -59,7 +59,7 @@ Public Class DatabaseBackDo
                 Case "ChapDownload_update"
                     e.Result = Database.update_Table(mTable, mKey, mKeyValue, mUpdatefield, mUpdateValue)
                 Case "saveChapContent"
-                    e.Result = getChapContent()
+                    e.Result = mDVlist.Invoke(New Func(Of String)(AddressOf getChapContent))
                 Case "getFileContent"
                     e.Result = My.Computer.FileSystem.ReadAllText(mName, System.Text.Encoding.Default)
                 Case "frmWebRead"
@@ -204,6 +204,7 @@ Public Class DatabaseBackDo
                 End Select
             End If
         Catch ex As Exception
+            ShowStandardError(ex, "bwAsyncSearch_RunWorkerCompleted")
         End Try
 
     End Sub
