@@ -52,7 +52,7 @@ Public Class DatabaseBackDo
                 Case "ChapDownload_update"
                     e.Result = Database.update_Table(mTable, mKey, mKeyValue, mUpdatefield, mUpdateValue)
                 Case "saveChapContent"
-                    e.Result = getChapContent()
+                    e.Result = mDVlist.Invoke(New Func(Of String)(AddressOf getChapContent))
                 Case "getFileContent"
                     ' Encoding.Default is the system ANSI code page, so files saved in another
                     ' encoding may read wrongly.
@@ -79,7 +79,7 @@ Public Class DatabaseBackDo
 
     Private Sub bwAsyncSearch_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs)
         ' Runs on the thread that called RunWorkerAsync, so form updates here are valid only when
-        ' started from the UI thread. Exceptions are discarded without a message.
+        ' started from the UI thread. Exceptions go to the error log.
         Try
             If Not e.Error Is Nothing Then
                 MessageBox.Show(e.Error.Message)
@@ -183,6 +183,7 @@ Public Class DatabaseBackDo
             End If
 
         Catch ex As Exception
+            ShowStandardError(ex, "bwAsyncSearch_RunWorkerCompleted")
         End Try
     End Sub
 
