@@ -16,16 +16,18 @@ Public Class DouBan
     Private Sub bwAsyncSearch_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
         Try
             Dim BGWorker As System.ComponentModel.BackgroundWorker = TryCast(sender, System.ComponentModel.BackgroundWorker)
-            ' Errors are caught here, so the completed handler gets no e.Error and e.Result stays
-            ' Nothing.
+            ' Errors are caught here, so the completed handler gets no e.Error and e.Result is set
+            ' to "".
             e.Result = modWeb.GetSourceUtf8(mSearchUrl)
+            If BGWorker.CancellationPending Then e.Cancel = True
         Catch ex As Exception
             ShowStandardError(ex, "bwAsyncSearch_DoWork BaiduBook")
+            e.Result = ""
         End Try
     End Sub
     Public Sub startRunBGSearch()
         Try
-            ' While a fetch is running, a call only requests cancellation and starts nothing. Set
+            ' While a fetch is running, a call requests cancellation and the fetch restarts when it ends. Set
             ' mSearchUrl before calling, because DoWork reads it on the worker thread.
             If Me.m_AsyncWorkerSearch.IsBusy Then
                 Me.m_AsyncWorkerSearch.CancelAsync()
@@ -48,6 +50,7 @@ Public Class DouBan
             If Not e.Error Is Nothing Then
                 MessageBox.Show(e.Error.Message)
             ElseIf e.Cancelled Then
+                Me.m_AsyncWorkerSearch.RunWorkerAsync()
 
             Else
                 Dim strNovels As String = ""
