@@ -171,6 +171,7 @@ Public Class Download
             mSql = "delete from TDOWNLOAD where D_ID='" & DVList.Rows(DVList.CurrentCell.RowIndex).Cells(3).Value.ToString.Replace("'", "''") & "'"
             AppDB.ExecuteSql(sysParams, mSql)
             DVList.Rows.RemoveAt(i)
+            If i < mRow Then mRow = mRow - 1
             ' After removal, selects the previous row. When the first row was removed, selection
             ' is left to the grid.
             If i > 0 Then
@@ -197,9 +198,10 @@ Public Class Download
                 If mRow < 0 Then mRow = 0
                 ' Status in cell 6: "0" queued, "1" in progress, "2" finished. Only "0" rows are
                 ' fetched. If the last row is reached without finding one, the method leaves
-                ' without starting anything.
+                ' without starting anything, and the next call scans from the top.
                 While Not DVList.Rows(mRow).Cells(6).Value.ToString = "0"
                     If mRow >= DVList.RowCount - 1 Then
+                        mRow = 0
                         Exit Sub
                     Else
                         mRow = mRow + 1
@@ -236,6 +238,12 @@ Public Class Download
                     ' handlers rely on that.
                     mRow = mRow + 1
                     fileDownloader.TryDownload()
+                Else
+                    DVList.Rows(mRow).DefaultCellStyle.ForeColor = Color.Gray
+                    DVList.Rows(mRow).Cells(0).Value = ImageListFlag.Images(3)
+                    DVList.Rows(mRow).Cells(6).Value = "2"
+                    update_DownloadTable("TDOWNLOAD", "D_ID", DVList.Rows(mRow).Cells(3).Value.ToString, "D_STATUS", "3")
+                    mRow = mRow + 1
                 End If
             Else
                 _IsPaused = True
