@@ -43,15 +43,9 @@ Public Class frmTianYaContent
         AddHandler m_AsyncWorkerSearch.DoWork, AddressOf Me.bwAsyncSearch_DoWork
     End Sub
     Private Sub bwAsyncSearch_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
-        Try
-
-            Dim worker As System.ComponentModel.BackgroundWorker = TryCast(sender, System.ComponentModel.BackgroundWorker)
-            ' Exceptions are handled here, so the completion handler sees Error as Nothing.
-            e.Result = GetSourceHtml(_URL)
-
-        Catch ex As Exception
-            ShowStandardError(ex, "bwAsyncSearch_DoWork Datamain")
-        End Try
+        Dim worker As System.ComponentModel.BackgroundWorker = TryCast(sender, System.ComponentModel.BackgroundWorker)
+        ' Exceptions are passed on, so the completion handler receives them in Error.
+        e.Result = GetSourceHtml(_URL)
     End Sub
     Public Sub startRunBGSearch()
         Try
