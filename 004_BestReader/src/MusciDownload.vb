@@ -17,6 +17,7 @@ Public Class MusciDownload
     Dim mIRows As Integer = 1
     Dim mIntTab As Integer = 0 '翻页时是否剧中
     Dim mCancel As Boolean = False
+    Dim mActiveID As String = ""
     Private _MP As MusicPlay
 
     Public Property MP() As MusicPlay
@@ -151,6 +152,7 @@ Public Class MusciDownload
             strSQL = "delete from TMUSIC where M_ID='" & DVList.Rows(DVList.CurrentCell.RowIndex).Cells(2).Value.ToString.Replace("'", "''") & "'"
             AppDB.ExecuteSql(sysParams, strSQL)
             DVList.Rows.RemoveAt(intCurRow)
+            If intCurRow < mRow Then mRow -= 1
             ' Selects the row above the deleted one; after deleting the first row the selection is
             ' left to the grid.
             If intCurRow > 0 Then
@@ -187,9 +189,10 @@ Public Class MusciDownload
                 srouceURL = ""
                 If mRow < 0 Then mRow = 0
                 ' Skips rows that already have a local path; if the last row is reached this way,
-                ' the call returns without starting anything.
+                ' the call returns without starting anything, and the next call scans from the top.
                 While DVList.Rows(mRow).Cells(5).Value.ToString <> ""
                     If mRow >= DVList.RowCount - 1 Then
+                        mRow = 0
                         Exit Sub
                     End If
                     mRow += 1
@@ -219,8 +222,12 @@ Public Class MusciDownload
                     downloader.DownloadPath = strFile     '设置保存文件的目录和默认名称
                     ' mRow moves past the row before the download starts, so the progress and
                     ' completion handlers always address the active row as mRow - 1.
+                    mActiveID = DVList.Rows(mRow).Cells(2).Value.ToString
                     mRow += 1
                     downloader.TryDownload() '下载文件
+                Else
+                    DVList.Rows(mRow).Cells(5).Value = ""
+                    mRow += 1
                 End If
             Else
                 _IsPaused = True
@@ -261,6 +268,18 @@ Public Class MusciDownload
         Dim strFile As String
         Try
             _IsPaused = True
+            Dim intFound As Integer = -1
+            For i As Integer = 0 To DVList.RowCount - 1
+                If Convert.ToString(DVList.Rows(i).Cells(2).Value) = mActiveID Then
+                    intFound = i
+                    Exit For
+                End If
+            Next
+            If intFound < 0 Then
+                stratDownFile()
+                Exit Sub
+            End If
+            mRow = intFound + 1
             If System.IO.File.Exists(DVList.Rows(mRow - 1).Cells(5).Value.ToString()) Then
                 DVList.Rows(mRow - 1).DefaultCellStyle.ForeColor = Color.FromArgb(76, 97, 143)
                 ' The local path is stored in the database only when the file exists on disk.
@@ -276,7 +295,7 @@ Public Class MusciDownload
                     strFile = strFile.Split("▓"c)(0)
                     ' An empty cell 5 makes the row eligible for a later scan again.
                     DVList.Rows(mRow - 1).Cells(5).Value = ""
-                    DVList.Rows(mRow - 1).Cells(6).Value = "strFile"
+                    DVList.Rows(mRow - 1).Cells(6).Value = strFile
                 Catch ex As Exception
                 End Try
             End If
