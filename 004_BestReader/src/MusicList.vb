@@ -5,6 +5,7 @@ Public Class MusicList
     Public mSearchUrl As String = "http://mp3.sogou.com/coo/sogoumbox/2008/0124.so?sl=0&filterId=sogouMboxFilter&sorterId=sogouMboxMetaSorter&page=1" & "&query=%CD%F5%B7%C6"
     Private mSearchLink As String = "" '调用百度搜索连接地址
     Private mIPage As Integer = 1
+    Private mSearchPending As Boolean = False
     Public mfrmMusicList As frmMusicList = Nothing
 
     '''创建表格的列的样式
@@ -61,15 +62,17 @@ Public Class MusicList
             Dim worker As System.ComponentModel.BackgroundWorker = TryCast(sender, System.ComponentModel.BackgroundWorker)
             e.Result = GetSourceHtml(mSearchUrl)
         Catch ex As Exception
+            e.Result = ""
             modFunction.ShowStandardError(ex, "bwAsyncSearch_DoWork frmmain")
         End Try
     End Sub
     Public Sub startRunBGSearch()
         Try
             PictureBox2.Visible = True
-            ' A busy worker is only asked to cancel, and no new search starts, so the caller must
-            ' call again to search with the new mSearchUrl.
+            ' A busy worker is asked to cancel, and the search with the new mSearchUrl starts
+            ' when it completes, so its results are not shown.
             If m_AsyncWorkerSearch.IsBusy Then
+                mSearchPending = True
                 m_AsyncWorkerSearch.CancelAsync()
             Else
                 m_AsyncWorkerSearch.RunWorkerAsync()
@@ -80,6 +83,11 @@ Public Class MusicList
     End Sub
     Private Sub bwAsyncSearch_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs)
         Try
+            If mSearchPending Then
+                mSearchPending = False
+                m_AsyncWorkerSearch.RunWorkerAsync()
+                Return
+            End If
             If e.Error IsNot Nothing Then
                 MessageBox.Show(e.Error.Message)
             ElseIf e.Cancelled Then
@@ -87,8 +95,8 @@ Public Class MusicList
                 Dim mIndex As Integer = 0
                 Dim strTmp As String = e.Result.ToString
                 PictureBox2.Visible = False
-                ' An empty result keeps the previous rows. The busy image is hidden only on this
-                ' successful path.
+                ' An empty result keeps the previous rows. The busy image is hidden on this path
+                ' and when the reply cannot be read.
                 If strTmp = "" Then Return
                 DVMusic.Rows.Clear()
                 Dim mXmlDoc As New XmlDocument()
@@ -124,7 +132,7 @@ Public Class MusicList
                     Next
                     ' Speed levels 0 to 5 map to icons d0, d2, d4, d6, d8 and d9; any other
                     ' numeric level falls back to d0.
-                    Select Case mSpeed
+                    Select Case If(IsNumeric(mSpeed), CDbl(mSpeed), -1)
                         Case 0 : tVal = My.Resources.d0
                         Case 1 : tVal = My.Resources.d2
                         Case 2 : tVal = My.Resources.d4
@@ -162,7 +170,8 @@ Public Class MusicList
                 Next
             End If
         Catch ex As Exception
-
+            PictureBox2.Visible = False
+            modFunction.ShowStandardError(ex, "bwAsyncSearch_RunWorkerCompleted")
         End Try
     End Sub
 #End Region 'background search music 
