@@ -15,7 +15,6 @@ Public Class NoteList
                     DataList.TabIndex = 0
                     DataList.PanelName = "DataList" & G_DataList.ToString
                     DataList.PanelForm = Me
-                    innerPanel.Controls.Add(DataList)
 
                     ' Each row needs at least three ◆ fields and four | parts in the first; a
                     ' shorter row throws, ending the loop, so later rows are dropped.
@@ -30,6 +29,7 @@ Public Class NoteList
                     If FromWebLink.IndexOf("pashu") > -1 Or FromWebLink.IndexOf("bingdi") > -1 Then
                         DataList.Label1.ForeColor = Color.Red
                     End If
+                    innerPanel.Controls.Add(DataList)
                     G_DataList += 1
                     DefAddNew += 1
                 End If
