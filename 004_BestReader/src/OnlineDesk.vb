@@ -86,7 +86,7 @@ Public Class OnlineDesk
                                     Exit For
                                 End If
                             Next
-                            DVList.Rows(ii).Cells(2).Value = mMyDesk.vectorControl1.XmlCode
+                            If ii < DVList.Rows.Count Then DVList.Rows(ii).Cells(2).Value = mMyDesk.vectorControl1.XmlCode
                         End If
 
                     End If
@@ -104,6 +104,7 @@ Public Class OnlineDesk
 
 
         Catch ex As Exception
+            DVList.Enabled = True
             ShowStandardError(ex, Me.Name + "DVList_CellContentClick")
         End Try
     End Sub
@@ -146,7 +147,7 @@ Public Class OnlineDesk
 
     Private Sub SaveToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveToolStripMenuItem.Click
         Try
-            DVList.Tag = DVList.Rows(DVList.CurrentCell.RowIndex).Cells(3).Value.ToString
+            If DVList.Tag Is Nothing Then DVList.Tag = DVList.Rows(DVList.CurrentCell.RowIndex).Cells(3).Value.ToString
             If My.Settings.MyDesk <> DVList.Rows(DVList.CurrentCell.RowIndex).Cells(1).Value.ToString Then
                 If mMyDesk.vectorControl1.XmlCode <> mMyDesk.vectorControl1.Tag.ToString Then
                     Dim ii As Integer = 0
@@ -157,14 +158,14 @@ Public Class OnlineDesk
                                 Exit For
                             End If
                         Next
-                        DVList.Rows(ii).Cells(2).Value = mMyDesk.vectorControl1.XmlCode
+                        If ii < DVList.Rows.Count Then DVList.Rows(ii).Cells(2).Value = mMyDesk.vectorControl1.XmlCode
                     End If
 
                 End If
 
             End If
         Catch ex As Exception
-
+            ShowStandardError(ex, "SaveToolStripMenuItem_Click")
         End Try
     End Sub
 End Class
