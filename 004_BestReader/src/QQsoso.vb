@@ -28,6 +28,7 @@ Public Class QQsoso
             ' system ANSI code page. Errors are reported here rather than passed on through
             ' e.Error.
             e.Result = modWeb.GetPage(mSearchUrl & mIPage.ToString, System.Text.Encoding.Default)
+            If worker.CancellationPending Then e.Cancel = True
         Catch ex As Exception
             ShowStandardError(ex, "bwAsyncSearch_DoWork BaiduBook")
         End Try
@@ -36,7 +37,7 @@ Public Class QQsoso
 
         Try
 
-            ' A start while busy only requests cancellation and does not queue the new search.
+            ' A start while busy only requests cancellation; the cancelled run then starts the new search.
             If (m_AsyncWorkerSearch.IsBusy) Then  '如果线程正在运行
                 m_AsyncWorkerSearch.CancelAsync()
             Else
@@ -60,6 +61,7 @@ Public Class QQsoso
                 MessageBox.Show(e.Error.Message) '运行报错
                 Return
             ElseIf (e.Cancelled) Then
+                startRunBGSearch()
             Else
 
                 Dim links As String = ""
@@ -78,6 +80,7 @@ Public Class QQsoso
                             For Each link As String In links.Split("▓"c)
                                 Try
                                     Dim s As String() = link.Split("◆"c)
+                                    If s.Length < 4 Then Continue For
                                     DVList.Rows.Add(s(0).Trim, s(1).ToUpper.Trim, s(2).ToUpper.Trim, "下载")
                                     ' The encoded link goes in the Tag of the link cell; the
                                     ' download step reads it from there.
@@ -137,6 +140,8 @@ Public Class QQsoso
     Private Sub DVList_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles DVList.DoubleClick
         Try
             If DVList.CurrentCell.RowIndex = -1 Then Exit Sub
+            Dim mPoint As Point = DVList.PointToClient(Cursor.Position)
+            If sender IsNot Nothing AndAlso DVList.HitTest(mPoint.X, mPoint.Y).RowIndex = -1 Then Exit Sub
             If Not G_Main.PropertiesWindow.Visible Then G_Main.PropertiesWindow.Show(G_Main.DockPanel, WeifenLuo.WinFormsUI.DockState.DockRight)
             Dim m3u As String = ""
             ' The Tag must hold Base64 text, decoded with the same ANSI code page as the fetched
