@@ -27,17 +27,18 @@ Public Class QiDianNew
     Private Sub bwAsyncSearch_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
         Try
             Dim worker As System.ComponentModel.BackgroundWorker = TryCast(sender, System.ComponentModel.BackgroundWorker)
-            ' On failure the exception is caught here and e.Result stays Nothing.
-            ' e.Result.ToString in the completed handler then throws into its outer Catch, which
-            ' ends the chain without advancing mIPage.
+            ' On failure the exception is caught here and e.Result is set to "", so the
+            ' completed handler skips this page and the chain goes on.
             e.Result = GetSourceHtml(mSearchUrl)
+            If worker.CancellationPending Then e.Cancel = True
         Catch ex As Exception
+            e.Result = ""
             ShowStandardError(ex, "bwAsyncSearch_DoWork frmmain")
         End Try
     End Sub
     ''' <summary>
-    ''' Starts a download only when none is running. If one is running, it just requests
-    ''' cancellation and starts nothing, so the call is not queued.
+    ''' Starts a download only when none is running. If one is running, it requests cancellation,
+    ''' and that download's completion starts the current mSearchUrl.
     ''' </summary>
     Public Sub startRunBGSearch()
         Try
@@ -75,8 +76,9 @@ Public Class QiDianNew
 
                 ' Hidden once any download finishes without error, in either mode.
                 PictureBox2.Visible = False
-                ' Cancelled is only True when DoWork sets e.Cancel, which it never does here.
+                ' A cancelled download's result is discarded and the current mSearchUrl starts.
                 If e.Cancelled Then
+                    startRunBGSearch()
                 Else
                     Dim mList As String = ""
 
@@ -335,7 +337,7 @@ Public Class QiDianNew
                                 If mIRows = 18 Then
                                 End If
                                 If mIRows <= DVListTree.RowCount - 1 Then
-                                    Dim mStr As String = DVListTree.Rows(mIRows).Cells(0).Value.ToString
+                                    Dim mStr As String = DVListTree.Rows(mIRows).Cells(1).Value.ToString
                                     If mStr.IndexOf(" ") > 0 Then
                                         mStr = Microsoft.VisualBasic.Right(mStr, mStr.Length - mStr.IndexOf(" ") - 1)
                                     End If
@@ -429,7 +431,7 @@ Public Class QiDianNew
 
     ''' <summary>
     ''' Rebuilds every list from the first. If a download is still running, startRunBGSearch only
-    ''' cancels it, and that download's completion continues the chain from the reset mIPage.
+    ''' cancels it, and that download's completion discards its result and restarts from the reset mIPage.
     ''' </summary>
     Private Sub UpdateToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UpdateToolStripMenuItem.Click
         DVListTree.Rows.Clear()
@@ -440,11 +442,13 @@ Public Class QiDianNew
 
 
     ''' <summary>
-    ''' Does the same toggle or search as a click on the title, but for a double click on any cell.
+    ''' Does the same toggle or search as a click on the title, but for a double click on any cell
+    ''' other than the icon and title, whose clicks are already handled by CellContentClick.
     ''' </summary>
     Private Sub DVList_CellMouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DVListTree.CellMouseDoubleClick
 
         Try
+            If e.ColumnIndex = 0 Or e.ColumnIndex = 1 Then Exit Sub
             Dim mstr2 As String = DVListTree.Rows(e.RowIndex).Cells(6).Value.ToString
             If IsNumeric(mstr2) Then
                 If DVListTree.Rows(e.RowIndex).Cells(0).Tag Is Nothing Then
