@@ -326,6 +326,36 @@ Public Class ReadingTests
                      End Sub)
     End Sub
 
+    ' A chapter whose last spread is exactly full: the next click opens the following chapter.
+    <Fact>
+    Public Sub BookStyleReaderGoesOnAfterAFullLastSpread()
+        WithMainForm(Sub(f, dir)
+                         Dim id As String = AddBook("西游", "1")
+                         ' Title, blank line, 77 lines and the closing line: two full spreads of 40.
+                         AppDB.UpdateData(BestReader.modBas.sysParams, "TBOOK_CONTENT", "BC_BOOK='" & id & "' and BC_TITLE='第1章'", {"BC_CONTENT〓" & String.Join(vbCrLf, Enumerable.Range(1, 77).Select(Function(i) "第" & i & "段。"))})
+                         f.MyCollect1.startRunBGSearch()
+                         Assert.True(WaitFor(Function() f.MyCollect1.DVList.RowCount = 1))
+                         Dim book As BestReader.frmNovelConetnt = OpenFromShelf(f, 0)
+                         Dim pages As New List(Of String)
+                         mOnForm = Function(x)
+                                       Dim r As BestReader.frmReadBook = TryCast(x, BestReader.frmReadBook)
+                                       If r Is Nothing Then Return False
+                                       Dim l As BestReader.ReadList = r.ReadBook1.ReadList1
+                                       If l.Label20.Text <> "1" OrElse l.Timer1.Enabled Then Return False
+                                       For i As Integer = 1 To 2
+                                           Raise(l.LinkLabel1, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(Nothing))
+                                           pages.Add(l.Label20.Text)
+                                       Next
+                                       pages.Add(l.L1.Text.Trim())
+                                       Raise(l.TextBox1, "OnKeyDown", New KeyEventArgs(Keys.Escape))
+                                       Return True
+                                   End Function
+                         book.ToolStripMenuItem3.PerformClick()
+                         Assert.Equal("3,1,第2章", String.Join(",", pages))
+                         book.Close()
+                     End Sub)
+    End Sub
+
     ' 快乐阅读 writes page\book.htm from Page\blank.htm with the chapters from the current one on.
     <Fact>
     Public Sub HtmlPageReaderWritesTheBookPage()

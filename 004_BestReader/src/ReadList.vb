@@ -114,7 +114,7 @@ Public Class ReadList
                     ' which ends the loop.
                     System.Windows.Forms.Application.DoEvents()
                     mRow = mRow + 1
-                    If mCancel Then Exit Do
+                    If mCancel Then Exit Function
                     ' Every 100 display lines (mRow 100, 200, ...) the partial result is split and
                     ' shown, so the first page appears before layout finishes. mRow is not reset
                     ' here, so callers set it to 0 first.
@@ -188,9 +188,9 @@ Public Class ReadList
 
             End Try
 
-            ' Past the chapter end, e.g. mPage 2 with fewer than 119 entries, next-page loads the
-            ' following chapter instead.
-            If strContentResult.Length < mPage * 40 + 39 Then
+            ' Past the chapter end, e.g. mPage 2 with no more than 120 lines (121 entries, the last
+            ' one the empty entry after the final "|"), next-page loads the following chapter instead.
+            If strContentResult.Length <= mPage * 40 + 41 Then
                 mNextChap = True
             Else
                 mNextChap = False
