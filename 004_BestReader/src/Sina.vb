@@ -28,14 +28,15 @@ Public Class Sina
             Dim bwAsync As BackgroundWorker = TryCast(sender, System.ComponentModel.BackgroundWorker)
 
             e.Result = GetSourceHtml(mSearchUrl)
+            If bwAsync.CancellationPending Then e.Cancel = True
         Catch ex As Exception
             ShowStandardError(ex, "bwAsyncSearch_DoWork frmmain")
         End Try
     End Sub
 
     ''' <summary>
-    ''' Starts a fetch of mSearchUrl only when the worker is idle; when busy it only calls
-    ''' CancelAsync and starts nothing new.
+    ''' Starts a fetch of mSearchUrl when the worker is idle; when busy it calls CancelAsync, and
+    ''' the cancelled fetch's completion starts mSearchUrl.
     ''' </summary>
     Sub startRunBGSearch()
         Try
@@ -54,8 +55,9 @@ Public Class Sina
                 MessageBox.Show(e.Error.Message)
             Else
                 PictureBox2.Visible = False
-                ' A cancelled run adds nothing and fetches no further category.
+                ' A cancelled run adds nothing and starts a fresh fetch of the current mSearchUrl.
                 If e.Cancelled = True Then
+                    startRunBGSearch()
                 Else
                     Dim Content As String = ""
                     Dim Totalpages As Integer
