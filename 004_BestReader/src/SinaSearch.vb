@@ -143,7 +143,7 @@ Public Class SinaSearch
                             ' Needs at least 15 fields. Field 2 is the name, 7 the author, 11 the
                             ' publisher, 0 the latest chapter, 14 the update time and 1 the text
                             ' after the link. The site prefix is stripped from the link.
-                            mResult &= myItemArr(2) & "  [ " & myItemArr(7).Replace("作者:", "") & " | 出版社 " & myItemArr(11) & " | 最新章节 >>> " & myItemArr(0) & " | " & myItemArr(14) & " 更新  ]◆" & mLink.Replace("http://vip.book.sina.com.cn/", "") & "◆" & myItemArr(1) & "▓"
+                            If myItemArr.Length >= 15 Then mResult &= myItemArr(2) & "  [ " & myItemArr(7).Replace("作者:", "") & " | 出版社 " & myItemArr(11) & " | 最新章节 >>> " & myItemArr(0) & " | " & myItemArr(14) & " 更新  ]◆" & mLink.Replace("http://vip.book.sina.com.cn/", "") & "◆" & myItemArr(1) & "▓"
                         End If
 
                     End If
@@ -165,6 +165,7 @@ Public Class SinaSearch
                 Content = Content.Replace("【", "▓")
                 Content = Content.Replace("】", "▓")
                 Dim NovelStr() As String = Content.Split("▓")
+                If NovelStr.Length > 10 Then
                 Dim mBookName, mBookType, mBookAuther, mBookPrice, mLastTitle, mLastTime, mIntroduce As String
                 mIntroduce = ""
                 mLastTitle = "网络原创 " & getNoHtmlText(NovelStr(3)).Trim & " "
@@ -173,12 +174,13 @@ Public Class SinaSearch
                 mIntroduce = getNoHtmlText(NovelStr(10)).Replace(vbCr, "").Replace(vbLf, "")
                 mLink = getMidString(NovelStr(7), "href=""", ".html")
                 ' Drops the last path segment, so a/123/456 becomes a/123. A link with no "/"
-                ' makes Left throw.
-                mLink = Left(mLink, mLink.LastIndexOf("/"))
+                ' is kept as it is.
+                If mLink.LastIndexOf("/") >= 0 Then mLink = Left(mLink, mLink.LastIndexOf("/"))
                 mLink = mLink.Replace("http://www.niubb.net/", "")
                 mBookType = getNoHtmlText(NovelStr(5)).Trim
                 mLastTime = getNoHtmlText(NovelStr(7)).Trim
                 mResult = mResult & mBookName & " [ " & mBookAuther & " | " & mLastTitle & "|" & mLastTime & "|" & mBookType & " ]◆" & mLink & "◆" & mIntroduce & "▓"
+                End If
             End If
 
         Catch ex As Exception
