@@ -26,6 +26,7 @@ Public Class TianYaContent
             'RunWorkerCompleted eventhandler.
             e.Result = GetSourceHtml(mSearchUrl)
         Catch ex As Exception
+            e.Result = ""
             ShowStandardError(ex, "bwAsyncSearch_DoWork frmmain")
         End Try
     End Sub
@@ -155,6 +156,7 @@ Public Class TianYaContent
 
     Private Sub UpdateToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles UpdateToolStripMenuItem.Click
         mIRows = 1
+        DVList.Rows.Clear()
         ' Resetting mIPage to 1 allows another five fetches.
         mIPage = 1
 
