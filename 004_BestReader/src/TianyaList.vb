@@ -16,13 +16,14 @@ Public Class TianyaList
         Try
             Dim workerSearch As System.ComponentModel.BackgroundWorker = TryCast(sender, System.ComponentModel.BackgroundWorker)
             e.Result = GetSourceUtf8(mSearchUrl)
+            If workerSearch.CancellationPending Then e.Cancel = True
         Catch ex As Exception
             ShowStandardError(ex, "bwAsyncSearch_DoWork frmmain")
         End Try
     End Sub
     Sub startRunBGSearch()
         Try
-            ' While a fetch is running, this only asks it to cancel and starts nothing new.
+            ' While a fetch is running, this asks it to cancel; its completion then starts mSearchUrl.
             If (m_AsyncWorkerSearch.IsBusy = True) Then
                 m_AsyncWorkerSearch.CancelAsync()
             Else
@@ -43,6 +44,7 @@ Public Class TianyaList
                 MessageBox.Show(e.Error.Message)
 
             ElseIf e.Cancelled Then
+                startRunBGSearch()
             Else
                 Dim result As String = ""
                 If TableLayoutPanel1.Visible Then TableLayoutPanel1.Visible = False
