@@ -32,6 +32,7 @@ Public Class frmMusicGet
             ' e.Error and a Nothing result, and e.Result.ToString then ends in the catch that
             ' shows "下载失败!".
             e.Result = GetSourceHtml(mSearchUrl)
+            If myWorker.CancellationPending Then e.Cancel = True
         Catch ex As Exception
             ShowStandardError(ex, "bwAsyncSearch_DoWork frmmain")
         End Try
@@ -140,6 +141,7 @@ Public Class frmMusicGet
     End Sub
 
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
+        m_AsyncWorkerSearch.CancelAsync()
         Me.Close()
     End Sub
 End Class
