@@ -41,11 +41,12 @@ Partial Public Class frmNovelConetnt
     End Sub
 
     Private Sub ToolStripMenuItem4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem4.Click
-        Dim frm As New frmAllRead
-        frm.mfrmNovelConetnt = Me
-        frm.mNovelContent = texteditorDetail.Text
-        frm.mNovelTitle = _Title
-        frm.ShowDialog()
+        Using frm As New frmAllRead
+            frm.mfrmNovelConetnt = Me
+            frm.mNovelContent = texteditorDetail.Text
+            frm.mNovelTitle = _Title
+            frm.ShowDialog()
+        End Using
     End Sub
 
     Private Sub getSearchData(ByVal ds As DataSet, ByVal KeyWord As String)
