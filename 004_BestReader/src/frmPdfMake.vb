@@ -25,6 +25,7 @@ Public Class frmPdfMake
     End Property
     
     Private Sub Button1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button1.Click
+        If Me.m_AsyncWorkerSearch.IsBusy Then Me.m_AsyncWorkerSearch.CancelAsync()
         Me.Close()
     End Sub
 
@@ -49,12 +50,9 @@ Public Class frmPdfMake
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub bwAsyncSearch_DoWork(ByVal sender As Object, ByVal e As DoWorkEventArgs)
-        Try
-            Dim worker As BackgroundWorker = TryCast(sender, BackgroundWorker)
-            e.Result = makePDF(_FileName)
-        Catch ex As Exception
-            ShowStandardError(ex, "bwAsyncSearch_DoWork AutoUpdate")
-        End Try
+        Dim worker As BackgroundWorker = TryCast(sender, BackgroundWorker)
+        e.Result = makePDF(_FileName)
+        e.Cancel = worker.CancellationPending
     End Sub
     ''' <summary>
     ''' 启动后台线程
@@ -82,8 +80,8 @@ Public Class frmPdfMake
     Private Sub bwAsyncSearch_RunWorkerCompleted(ByVal sender As Object, ByVal e As RunWorkerCompletedEventArgs)
         Try
 
-            ' The form closes by itself only on success. On error or cancel it stays open for
-            ' Button1.
+            ' The form closes by itself only on success. On error it stays open for Button1
+            ' (取消), which cancels a running build and closes the form.
             If Not (e.Error Is Nothing) Then
                 Windows.Forms.MessageBox.Show(e.Error.Message)
             ElseIf e.Cancelled Then
@@ -99,8 +97,8 @@ Public Class frmPdfMake
 
 #End Region
     ''' <summary>
-    ''' Always returns True. Failures are only written to standard error, and the document is closed
-    ''' either way.
+    ''' Returns True on success. Failures are written to standard error and rethrown, and the document
+    ''' is closed either way.
     ''' </summary>
     Private Function makePDF(ByVal strFile As String) As Boolean
         Dim document As New Document(PageSize.A4, 50, 50, 50, 50)
@@ -126,6 +124,7 @@ Public Class frmPdfMake
 
             Dim i As Integer
             For i = 0 To _frmNC.DVList.RowCount - 1
+                If Me.m_AsyncWorkerSearch.CancellationPending Then Exit For
                 ' Style 1 is bold for the title, 0 below is normal, and 4 on the link is
                 ' underline.
                 font = New Font(bfont, 12, 1)
@@ -153,6 +152,11 @@ Public Class frmPdfMake
             Next
         Catch ex As Exception
             System.Console.Error.WriteLine(ex.StackTrace)
+            Try
+                document.Close()
+            Catch
+            End Try
+            Throw
         End Try
         document.Close()
 
