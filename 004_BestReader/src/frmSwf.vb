@@ -150,6 +150,8 @@ Public Class frmSwf
                     ' moves on to the next image.
                     iImage += 1
                     downloader.TryDownload()
+                Else
+                    iImage += 1
                 End If
 
 
@@ -292,7 +294,7 @@ Public Class frmSwf
     End Sub
 
     Private Sub ToolStripButton3_Click(sender As Object, e As EventArgs) Handles ToolStripButton3.Click
-        myAxShockwaveFlash1.Forward()
+        If myAxShockwaveFlash1 IsNot Nothing Then myAxShockwaveFlash1.Forward()
     End Sub
 
     Private Sub ToolStripButton4_Click(sender As Object, e As EventArgs) Handles ToolStripButton4.Click
