@@ -67,12 +67,13 @@ Public Class frmUpdate
     Private Sub btnAbort_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAbort.Click
         On Error Resume Next
         _IsPaused = False
+        Dim wasRunning As Boolean = Me.downloader.IsRunning
 
         If Me.downloader.IsRunning Then
             Me.downloader.AbortDownload()
         End If
         downloader.Dispose()
-        If System.IO.File.Exists(mUpdateFile) Then
+        If wasRunning AndAlso System.IO.File.Exists(mUpdateFile) Then
             System.IO.File.Delete(mUpdateFile)
         End If
         AllowClose = True
