@@ -74,7 +74,9 @@ Public Class frmUser
                     setDVWidth()
                     ' iPMN is the 1-based rank of the row whose name equals My.Settings.Bak2, so
                     ' the row index is iPMN - 1; iPMN stays 0 when no listed row matches.
-                    Me.DVList.CurrentCell = Me.DVList.Rows(iPMN - 1).Cells(1)
+                    If iPMN > 0 Then
+                        Me.DVList.CurrentCell = Me.DVList.Rows(iPMN - 1).Cells(1)
+                    End If
                     Label2.Text = Label2.Text + vbCrLf + vbCrLf + "江湖排名: " + iPMN.ToString
                 End If
             End If
