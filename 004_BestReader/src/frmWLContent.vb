@@ -68,7 +68,7 @@ Public Class frmWLContent
             aValue(14) = "WL_TYPE〓"
             aValue(15) = "WL_STATUS〓"
             aValue(16) = "WL_FLAG〓0"
-            aValue(17) = "WL_CREATE_DATE〓" & Format(Now, "yyyy-MM-dd hh:mm:ss")
+            aValue(17) = "WL_CREATE_DATE〓" & Format(Now, "yyyy-MM-dd HH:mm:ss")
             aValue(18) = "WL_LAST_USER〓" & sysParams(1)
             aValue(19) = "WL_LAST_DATETIME〓" & Now
 
@@ -92,7 +92,10 @@ Public Class frmWLContent
                 Return
             End If
             ' The copy is made before saving, so the text survives a failed save.
-            Clipboard.SetText(Me.AlphaBlendTextBox1.Text)
+            Try
+                Clipboard.SetText(Me.AlphaBlendTextBox1.Text)
+            Catch clipEx As Exception
+            End Try
             ' saveWorkLog catches and shows its own errors, so those never reach the Catch below.
             saveWorkLog()
         Catch ex As Exception
