@@ -13,23 +13,24 @@ Public Class frmWebRead
     ''' <remarks></remarks>
     Private Sub getImageAndSwf()
         Dim strList As String = "", strSWF As String = ""
-        ' _Image and _Swf are only filled when the swfs folder exists. Otherwise both stay
-        ' Nothing.
+        ' _Image and _Swf are always filled. A missing folder leaves only the one empty entry.
         If System.IO.Directory.Exists(AppDomain.CurrentDomain.BaseDirectory & "Page\swfs") Then
             Dim dir1 As New System.IO.DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory & "Page\swfs\")
             Dim filesROM As System.IO.FileInfo() = dir1.GetFiles("*.swf")
             For Each f As System.IO.FileInfo In filesROM
                 strList &= f.Name & "|"
             Next
-            ' Each name is followed by "|", so the array always ends with one empty entry.
-            _Swf = strList.Split("|")
-            dir1 = New System.IO.DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory & "Page\images\Normal\")
-            filesROM = dir1.GetFiles("*.jpg")
+        End If
+        ' Each name is followed by "|", so the array always ends with one empty entry.
+        _Swf = strList.Split("|")
+        If System.IO.Directory.Exists(AppDomain.CurrentDomain.BaseDirectory & "Page\images\Normal") Then
+            Dim dir1 As New System.IO.DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory & "Page\images\Normal\")
+            Dim filesROM As System.IO.FileInfo() = dir1.GetFiles("*.jpg")
             For Each f As System.IO.FileInfo In filesROM
                 strSWF &= f.Name & "|"
             Next
-            _Image = strSWF.Split("|")
         End If
+        _Image = strSWF.Split("|")
 
     End Sub
     ''' <summary>
@@ -447,6 +448,7 @@ Public Class frmWebRead
                 Me.WindowState = FormWindowState.Maximized
             End If
         End If
+        frmC.Dispose()
     End Sub
 #End Region
 
