@@ -11,6 +11,7 @@ Public Class myCollect
     ''' </summary>
     Public mDS As DataSet = Nothing
     Dim mBooCheck As Boolean = False
+    Dim mBooReload As Boolean = False
     Public mBooDel As Boolean = False
     Private Sub iniBackGroundSearch()
         m_AsyncWorkerSearch.WorkerReportsProgress = True
@@ -43,10 +44,11 @@ Public Class myCollect
     Public Sub startRunBGSearch()
         Try
 
-            ' While a load is running, this call only requests cancellation and starts no new
-            ' load. DoWork never checks CancellationPending, so the running load still completes
-            ' with its result.
+            ' While a load is running, this call requests cancellation and marks a reload that
+            ' starts once the running load completes. DoWork never checks CancellationPending, so
+            ' the running load still completes with its result.
             If m_AsyncWorkerSearch.IsBusy Then
+                mBooReload = True
                 m_AsyncWorkerSearch.CancelAsync()
             Else
                 m_AsyncWorkerSearch.RunWorkerAsync()
@@ -69,6 +71,11 @@ Public Class myCollect
     End Sub
     Private Sub bwAsyncSearch_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs)
         Try
+            If mBooReload Then
+                mBooReload = False
+                m_AsyncWorkerSearch.RunWorkerAsync()
+                Exit Sub
+            End If
             If e.Error IsNot Nothing Then
                 MessageBox.Show(e.Error.Message)
                 Exit Sub
@@ -79,7 +86,10 @@ Public Class myCollect
                 mDS = ds
                 ' After a delete, only mDS is refreshed. The grid, the timer and PictureBox2 are
                 ' left untouched.
-                If mBooDel Then Exit Sub
+                If mBooDel Then
+                    mBooDel = False
+                    Exit Sub
+                End If
                 getColletcList("")
                 Timer1.Enabled = True
             End If
@@ -195,10 +205,9 @@ Public Class myCollect
     Private Function checkMenuItem(ByVal Name As String) As Boolean
         checkMenuItem = False
         For Each tItem As ToolStripItem In G_Main.ContextMenuStrip1.Items
-            ' This is a substring match, so a type counts as present if any item's text contains
-            ' it. For example, type "收藏" is never added because "所有收藏" contains it, and an empty
-            ' type always matches because IndexOf("") is 0.
-            If tItem.Text.IndexOf(Name) > -1 Then
+            ' This is an exact match, so a type counts as present only if an item's text equals
+            ' it.
+            If tItem.Text = Name Then
                 checkMenuItem = True
                 Exit For
             End If
@@ -266,11 +275,9 @@ Public Class myCollect
                     If IsNumeric(DVList.Rows(e.RowIndex).Cells(6).Value.ToString) Then
                         myReader.mSavePage = CLng(DVList.Rows(e.RowIndex).Cells(6).Value.ToString)
                     End If
-                    ' Mid is 1-based and the length runs from the last backslash to the last dot.
-                    ' For "C:\books\abc.txt" the backslash is at 8 and the dot at 12, so Mid(s,
-                    ' 10, 3) gives "abc". A path with no dot after its last backslash gives a
-                    ' negative length, and Mid throws.
-                    myReader.mNovelTitle = Mid(strUrl, strUrl.LastIndexOf("\") + 2, strUrl.LastIndexOf(".") - strUrl.LastIndexOf("\") - 1)
+                    ' The title is the file name without its extension. For "C:\books\abc.txt"
+                    ' it is "abc".
+                    myReader.mNovelTitle = System.IO.Path.GetFileNameWithoutExtension(strUrl)
                     myReader.ShowDialog()
                     Dim strID As String = DVList.Rows(e.RowIndex).Cells(3).Value.ToString
                     If Not strID = "" Then
