@@ -34,7 +34,7 @@ Public Module modFunction
                 maxNum = mtchs.Count - 1
                 For i = 0 To maxNum
                     Dim strItem As String = mtchs(i).Value
-                    If strItem.IndexOf("br") > 0 Then
+                    If Regex.IsMatch(strItem, "^<\s*/?\s*br\b") Then
                         retString = retString.Replace(strItem, vbCrLf)
                     ElseIf strItem = "<p>" Then
                         retString = retString.Replace(strItem, vbCrLf & vbCrLf)
@@ -97,9 +97,9 @@ Public Module modFunction
             strOutput = regex.Replace(strOutput, aryRep(i))
         Next
 
-        strOutput.Replace("<", "")
-        strOutput.Replace(">", "")
-        strOutput.Replace(vbCrLf, "")
+        strOutput = strOutput.Replace("<", "")
+        strOutput = strOutput.Replace(">", "")
+        strOutput = strOutput.Replace(vbCrLf, "")
         Return strOutput
     End Function
 
@@ -121,7 +121,10 @@ Public Module modFunction
         Try
             ' Mid is 1-based, hence the +1. For "a[xy]b" with "[" and "]": start 3, length 2,
             ' giving "xy".
-            retStr = Mid(strContent, strContent.IndexOf(strStart) + strStart.Length + 1, (strContent.IndexOf(strEnd) - strContent.IndexOf(strStart) - strStart.Length))
+            Dim startPos As Integer = strContent.IndexOf(strStart)
+            Dim endPos As Integer = -1
+            If startPos >= 0 Then endPos = strContent.IndexOf(strEnd, startPos + strStart.Length)
+            If endPos >= 0 Then retStr = Mid(strContent, startPos + strStart.Length + 1, (endPos - startPos - strStart.Length))
         Catch ex As Exception
         End Try
         Return retStr
