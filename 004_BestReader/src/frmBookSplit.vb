@@ -135,8 +135,8 @@ Public Class frmBookSplit
                             ' For example, i = 3 gives the suffix "000003", so string order
                             ' follows chapter order.
                             tArr(12, i) = "BC_SORT〓" & Format(Now, "yyyyMMddHHmmss") & Format(i, "000000")
-                            tArr(13, i) = "BC_CREATE_DATE〓" & Format(Now, "yyyy-MM-dd hh:mm:ss")
-                            tArr(14, i) = "BC_UPDATE_DATE〓" & Format(Now, "yyyy-MM-dd hh:mm:ss")
+                            tArr(13, i) = "BC_CREATE_DATE〓" & Format(Now, "yyyy-MM-dd HH:mm:ss")
+                            tArr(14, i) = "BC_UPDATE_DATE〓" & Format(Now, "yyyy-MM-dd HH:mm:ss")
                             tArr(15, i) = "BC_USER〓" & sysParams(1)
 
                             i = i + 1
