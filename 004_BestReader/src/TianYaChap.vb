@@ -177,6 +177,7 @@ Public Class TianYaChap
     ''' </summary>
     Private Sub UpdateToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UpdateToolStripMenuItem.Click
         mIRows = 1
+        DVList.Rows.Clear()
         mIPage = 1
         mSearchUrl = "http://www.tianya.cn/new/publicforum/articleslist.asp?pageNO=" + mIPage.ToString + "&strItem=culture&Part=0&NextArticle=2009%2D7%2D7+19%3A35%3A47&strSubItem=&strSubItem2="
         startRunBGSearch()
