@@ -204,9 +204,8 @@ Public Class frmMain
         NotifyIcon1.Text = Status
     End Sub
     Private Sub updateMainFile()
-        On Error Resume Next
+        On Error GoTo UpdateFailed
         Me.Hide()
-        killMainProgram()
         mUpdateFile = fileContents.Split("|")(1)
         Dim UpdateFilePath As String = G_STARTPATH & "update\tmp"
 
@@ -219,6 +218,8 @@ Public Class frmMain
 
         Dim isok As Boolean = UnZip(mUpdateFile, UpdateFilePath)
         If isok Then
+            ' The main program is ended only once the package has unzipped, so its files can be overwritten.
+            killMainProgram()
             modbas.CopyDirectory(UpdateFilePath, G_STARTPATH)
             IO.Directory.Delete(UpdateFilePath, True)
             Thread.Sleep(200)
@@ -230,6 +231,11 @@ Public Class frmMain
 
 
 
+        AllowClose = True
+        Application.Exit()
+        Exit Sub
+UpdateFailed:
+        MsgBox(Err.Description, MsgBoxStyle.Critical, "系统提示")
         AllowClose = True
         Application.Exit()
     End Sub
@@ -313,6 +319,7 @@ Public Class frmMain
     Private Sub killMainProgram()
         For Each o As Process In Process.GetProcessesByName(fileContents.Split("|")(4))
             o.Kill()
+            o.WaitForExit()
         Next
     End Sub
 
