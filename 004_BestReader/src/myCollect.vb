@@ -46,7 +46,7 @@ Public Class myCollect
 
             ' While a load is running, this call requests cancellation and marks a reload that
             ' starts once the running load completes. DoWork never checks CancellationPending, so
-            ' the running load still completes with its result.
+            ' the running load still completes, and its result is passed over for the reload.
             If m_AsyncWorkerSearch.IsBusy Then
                 mBooReload = True
                 m_AsyncWorkerSearch.CancelAsync()
